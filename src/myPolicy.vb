@@ -1,0 +1,11 @@
+Imports System.Net
+Imports System.Security.Cryptography.X509Certificates
+
+Public Class MyPolicy
+    Implements ICertificatePolicy
+    Public Function CheckValidationResult(ByVal srvPoint As ServicePoint, ByVal cert As X509Certificate, ByVal request As WebRequest, ByVal certificateProblem As Integer) As Boolean Implements ICertificatePolicy.CheckValidationResult
+        ' Only a zero problem code is accepted; any reported certificate problem fails the
+        ' request.
+        Return certificateProblem = 0
+    End Function
+End Class
