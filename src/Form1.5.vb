@@ -8,11 +8,6 @@ Imports Microsoft.Win32
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Passing -1 for both sizes asks Windows to trim the process working set as far as it can.
-    ''' Timer1 does this on every tick while items are pending.
-    ''' </summary>
-    Declare Auto Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal procHandle As IntPtr, ByVal min As Integer, ByVal max As Integer) As Boolean
     Private Sub btn_exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_exit.Click
         Try
             ' Confirm first, because the pending and finished lists cannot be restored once they

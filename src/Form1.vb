@@ -53,12 +53,11 @@ Public Shared Function SetProcessWorkingSetSize( _
     ''' <summary>
     ''' VB names are case-insensitive, so inside this class a bare Thread in an expression binds to
     ''' this field, not to System.Threading.Thread; call the type's shared members through
-    ''' Threading.Thread. These three arrays are Nothing until they are ReDim'd, so any indexing
-    ''' before that throws NullReferenceException.
+    ''' Threading.Thread. The three arrays hold indexes 0 to 9; the upload slots are 1 to 5.
     ''' </summary>
-    Public thread() As Thread
-    Public canel_thread() As Boolean
-    Public row_thread() As Integer
+    Public thread(9) As Thread
+    Public canel_thread(9) As Boolean
+    Public row_thread(9) As Integer
     Public queue_up As Integer
     Public form4_allrwo As String
     ''' <summary>
@@ -77,7 +76,7 @@ Public Shared Function SetProcessWorkingSetSize( _
     ''' This icon is not WithEvents either, so its click and menu handlers must be attached with
     ''' AddHandler. A NotifyIcon stays in the tray until it is hidden or disposed.
     ''' </summary>
-    Public NotifyIcon1 As NotifyIcon
+    Public NotifyIcon1 As New NotifyIcon
     ''' <summary>
     ''' The ownership rule above also applies to these items: each one may sit in only one ListView
     ''' at a time.
