@@ -6,7 +6,7 @@ Imports Xunit.Runners
 ''' program's exe, Welretro.ini and libkernel32.so are copied, as beside the real exe.
 ''' </summary>
 Module Program
-    Function Main() As Integer
+    Function Main(ByVal args() As String) As Integer
         Dim passed As Integer = 0, failed As Integer = 0
         Dim finished As New ManualResetEvent(False)
         Using runner As AssemblyRunner = AssemblyRunner.WithoutAppDomain(GetType(Program).Assembly.Location)
@@ -16,7 +16,7 @@ Module Program
                                                 Console.WriteLine("FAIL " & info.TestDisplayName & vbLf & info.ExceptionMessage & vbLf & info.ExceptionStackTrace)
                                             End Sub
             runner.OnExecutionComplete = Sub(info) finished.Set()
-            runner.Start(parallel:=False)
+            runner.Start(typeName:=If(args.Length > 0, args(0), Nothing), parallel:=False)
             finished.WaitOne()
             While runner.Status <> AssemblyRunnerStatus.Idle
                 Thread.Sleep(50)

@@ -11,6 +11,7 @@ Imports WindowsApplication1
 Public Module Ui
     Private ReadOnly jobs As New BlockingCollection(Of Action)
     Private ui_thread As Thread
+    Private dialog_failure As Exception
 
     Friend ReadOnly Property Forms As WindowsApplication1.My.MyProject.MyForms
         Get
@@ -40,7 +41,9 @@ Public Module Ui
         Dim done As New ManualResetEvent(False)
         jobs.Add(Sub()
                      Try
+                         dialog_failure = Nothing
                          body()
+                         If dialog_failure IsNot Nothing Then Throw dialog_failure
                      Catch ex As Exception
                          failure = ex
                      End Try
@@ -79,6 +82,55 @@ Public Module Ui
                                End Sub
         timer.Start()
         Return seen
+    End Function
+
+    ''' <summary>The repository's top folder (the exe runs in tests/bin/Debug/net48).</summary>
+    Public ReadOnly Property Top As String
+        Get
+            Return Path.GetFullPath(Path.Combine(Dir, "..", "..", "..", ".."))
+        End Get
+    End Property
+
+    ''' <summary>A first start: the default Welretro.ini with the given Connect values, and no saved lists.</summary>
+    Public Sub Reset(Optional ByVal max_Retry As Integer = 2, Optional ByVal max_up_count As Integer = 2)
+        For Each name As String In New String() {"ULQueue.dat", "DoneQueue.dat", "Proxy.dat"}
+            File.Delete(Path.Combine(Dir, name))
+        Next
+        File.WriteAllText(Path.Combine(Dir, "Welretro.ini"), File.ReadAllText(Path.Combine(Top, "src", "Welretro.ini")) _
+            .Replace("max_Retry=3", "max_Retry=" & max_Retry).Replace("max_up_count=2", "max_up_count=" & max_up_count))
+        NewProcess()
+    End Sub
+
+    ''' <summary>Drops the dialogs' default instances, as a new start of the program has none.</summary>
+    Public Sub NewProcess()
+        Forms.Form2 = Nothing
+        Forms.Form3 = Nothing
+        Forms.Form4 = Nothing
+        Forms.Form6 = Nothing
+        Forms.Form8 = Nothing
+    End Sub
+
+    ''' <summary>Runs the action once, inside the dialog's message loop, the next time it is shown.</summary>
+    Public Sub WhenShown(ByVal dialog As Form, ByVal action As Action)
+        Dim handler As EventHandler = Nothing
+        handler = Sub(sender, e)
+                      RemoveHandler dialog.Shown, handler
+                      dialog.BeginInvoke(New Action(Sub()
+                                                        Try
+                                                            action()
+                                                        Catch ex As Exception
+                                                            dialog_failure = ex
+                                                            dialog.Close()
+                                                        End Try
+                                                    End Sub))
+                  End Sub
+        AddHandler dialog.Shown, handler
+    End Sub
+
+    ''' <summary>A queue row in the fifteen columns that Form2 and Form8 write.</summary>
+    Public Function Row(ByVal number As String, ByVal file As String, ByVal image As Integer, Optional ByVal account As String = "", _
+                        Optional ByVal script As String = "", Optional ByVal schedule As String = "", Optional ByVal proxy As String = "") As ListViewItem
+        Return New ListViewItem(New String() {number, Path.GetFileName(file), "1,234", "", "", "", "", account, file, schedule, proxy, "desc " & number, script, "", ""}, image)
     End Function
 
     ''' <summary>Shows the main window as the program starts it, from the files beside the exe.</summary>
