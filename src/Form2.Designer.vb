@@ -96,8 +96,8 @@ Partial Class Form2
         Me.RadioButton2.AutoSize = True
         Me.RadioButton2.Location = New System.Drawing.Point(120, 20)
         Me.RadioButton2.Text = "加入佇列 (停止)"
-        Me.RadioButton3.AutoSize = True
         Me.RadioButton3.Location = New System.Drawing.Point(12, 46)
+        Me.RadioButton3.Size = New System.Drawing.Size(52, 20)
         Me.RadioButton3.Text = "排程"
         Me.DateTimePicker1.CustomFormat = "yyyy/MM/dd HH:mm"
         Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
