@@ -141,6 +141,19 @@ Public Module Ui
         Return main
     End Function
 
+    ''' <summary>Runs the body with the main window of a first start (see Reset), and closes it after.</summary>
+    Public Sub WithMain(ByVal body As Action(Of Form1), Optional ByVal max_Retry As Integer = 2)
+        Run(Sub()
+                Reset(max_Retry)
+                Dim main As Form1 = StartMain()
+                Try
+                    body(main)
+                Finally
+                    CloseMain()
+                End Try
+            End Sub)
+    End Sub
+
     ''' <summary>Closes the main window the way a user does, answering 確定要關閉程式 with Yes.</summary>
     Public Sub CloseMain()
         Dim main As Form1 = Forms.Form1

@@ -63,52 +63,40 @@ Public Class UploadTests
 
     <Fact>
     Public Sub AFileUploadedWithFilehostGdlEndsWithItsLinks()
-        Ui.Run(Sub()
-                   Ui.Reset()
-                   Dim main = Ui.StartMain()
-                   Try
-                       Dim data = DataFile(300000)
-                       Dim row = Upload(main, data, "bob:secret", HostScript(), Function(r) main.不閃的listview3.Items.Count = 1)
-                       Assert.Same(row, main.不閃的listview3.Items(0))
-                       Assert.Equal(1, row.ImageIndex)
-                       Dim links() As String = row.SubItems(6).Text.Split("^"c)
-                       Assert.Equal(2, links.Length)
-                       Assert.Matches("^http://127\.0\.0\.1:\d+/d/\w+/data300000\.bin$", links(0))
-                       Assert.Equal("300,000 / 300,000", row.SubItems(2).Text)
-                       Assert.Equal("100%", row.SubItems(3).Text)
-                       Assert.NotEqual("", row.SubItems(14).Text)
-                       Assert.Contains(Log(row), Function(l) l.Contains("众上傳完成"))
-                       Using web As New WebClient With {.Proxy = Nothing}
-                           Assert.Equal(File.ReadAllBytes(data), web.DownloadData(links(0)))
-                           web.DownloadString(links(1))
-                           Assert.Throws(Of WebException)(Function() web.DownloadData(links(0)))
-                       End Using
-                       ' The slot is free again.
-                       Assert.True(Ui.WaitFor(Function() row.Tag.ToString = "98754", 5))
-                       Assert.Equal("", upl_idpw(1))
-                       Assert.Equal(0, speed_(1))
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(main)
+                        Dim data = DataFile(300000)
+                        Dim row = Upload(main, data, "bob:secret", HostScript(), Function(r) main.不閃的listview3.Items.Count = 1)
+                        Assert.Same(row, main.不閃的listview3.Items(0))
+                        Assert.Equal(1, row.ImageIndex)
+                        Dim links() As String = row.SubItems(6).Text.Split("^"c)
+                        Assert.Equal(2, links.Length)
+                        Assert.Matches("^http://127\.0\.0\.1:\d+/d/\w+/data300000\.bin$", links(0))
+                        Assert.Equal("300,000 / 300,000", row.SubItems(2).Text)
+                        Assert.Equal("100%", row.SubItems(3).Text)
+                        Assert.NotEqual("", row.SubItems(14).Text)
+                        Assert.Contains(Log(row), Function(l) l.Contains("众上傳完成"))
+                        Using web As New WebClient With {.Proxy = Nothing}
+                            Assert.Equal(File.ReadAllBytes(data), web.DownloadData(links(0)))
+                            web.DownloadString(links(1))
+                            Assert.Throws(Of WebException)(Function() web.DownloadData(links(0)))
+                        End Using
+                        ' The slot is free again.
+                        Assert.True(Ui.WaitFor(Function() row.Tag.ToString = "98754", 5))
+                        Assert.Equal("", upl_idpw(1))
+                        Assert.Equal(0, speed_(1))
+                    End Sub)
     End Sub
 
     <Fact>
     Public Sub AWrongPasswordFailsEveryRunAndEndsWithImage2()
-        Ui.Run(Sub()
-                   Ui.Reset(max_Retry:=2)
-                   Dim main = Ui.StartMain()
-                   Try
-                                              Dim row = Upload(main, DataFile(1000), "bob:wrong", HostScript(), Function(r) r.ImageIndex = 2)
-                       Dim failures = Log(row).Where(Function(l) l.Contains("刕")).ToArray()
-                       Assert.Equal(2, failures.Length)
-                       Assert.Contains("登入失敗", failures(1))
-                       Assert.Equal("", row.SubItems(6).Text)
-                       Assert.Equal(0, main.不閃的listview3.Items.Count)
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(main)
+                                               Dim row = Upload(main, DataFile(1000), "bob:wrong", HostScript(), Function(r) r.ImageIndex = 2)
+                        Dim failures = Log(row).Where(Function(l) l.Contains("刕")).ToArray()
+                        Assert.Equal(2, failures.Length)
+                        Assert.Contains("登入失敗", failures(1))
+                        Assert.Equal("", row.SubItems(6).Text)
+                        Assert.Equal(0, main.不閃的listview3.Items.Count)
+                    End Sub, max_Retry:=2)
     End Sub
 
     <Fact>
@@ -138,20 +126,14 @@ Public Class UploadTests
 
     <Fact>
     Public Sub AnUnknownCommandEndsWithImage11()
-        Ui.Run(Sub()
-                   Ui.Reset()
-                   Dim main = Ui.StartMain()
-                   Try
-                                              Dim row = Upload(main, DataFile(1000), "", Script("' a comment" & vbLf & vbLf & "SET x|1" & vbLf & "GETT http://127.0.0.1:1/"), _
-                                    Function(r) r.ImageIndex = 11)
-                       Assert.Contains(Log(row), Function(l) l.Contains("刕第 4 行: 不明的指令 GETT"))
-                       ' A missing script ends the same way.
-                       main.不閃的listview1.Items.Clear()
-                       Upload(main, DataFile(1000), "", "/tmp/no such script.gdl", Function(r) r.ImageIndex = 11)
-                   Finally
-                       Ui.CloseMain()
-                   End Try
-               End Sub)
+        Ui.WithMain(Sub(main)
+                                               Dim row = Upload(main, DataFile(1000), "", Script("' a comment" & vbLf & vbLf & "SET x|1" & vbLf & "GETT http://127.0.0.1:1/"), _
+                                     Function(r) r.ImageIndex = 11)
+                        Assert.Contains(Log(row), Function(l) l.Contains("刕第 4 行: 不明的指令 GETT"))
+                        ' A missing script ends the same way.
+                        main.不閃的listview1.Items.Clear()
+                        Upload(main, DataFile(1000), "", "/tmp/no such script.gdl", Function(r) r.ImageIndex = 11)
+                    End Sub)
     End Sub
 
     <Fact>
