@@ -72,10 +72,10 @@ Public Class Form2
         Form1.不閃的listview1.ListViewItemSorter = Nothing
         For Each file_ As String In Form6.ListBox4.Items
             index += 1
+            Dim info As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(file_)
             Dim listviewitem_ As New ListViewItem(Format(index, "0000"))
             listviewitem_.ImageIndex = image_index
-            listviewitem_.SubItems.AddRange(New String() {My.Computer.FileSystem.GetFileInfo(file_).Name, _
-                Format(Val(My.Computer.FileSystem.GetFileInfo(file_).Length), "###,###,###,###,###"), "", "", "", "", _
+            listviewitem_.SubItems.AddRange(New String() {info.Name, Format(Val(info.Length), "###,###,###,###,###"), "", "", "", "", _
                 account, file_, Scheduling_str, proxy, TextBox2.Text, gdl_path_, "", ""})
             Form1.不閃的listview1.Items.Add(listviewitem_)
         Next

@@ -31,11 +31,7 @@ Partial Public Class up_
                         If links_(i) <> "" Then last = i
                     Next
                     If last > 0 Then
-                        up_succes = True
-                        Dim all_links As String = links_(1)
-                        For i As Integer = 2 To last
-                            all_links &= "^" & links_(i)
-                        Next
+                        Dim all_links As String = String.Join("^", links_, 1, last)
                         Report("6", all_links)
                         Report("14", Now.ToString)
                         Report_log("众上傳完成: " & all_links)
@@ -119,9 +115,9 @@ Partial Public Class up_
         If mm.Success AndAlso Val(mm.Groups(1).Value) <= 10 AndAlso Val(mm.Groups(2).Value) <= 10 Then
             Return MatchCollection(CInt(mm.Groups(1).Value), CInt(mm.Groups(2).Value)) & ""
         End If
-        For Each kv As KeyValuePair(Of String, String) In user_var
-            If String.Compare(kv.Key, name, True) = 0 Then Return kv.Value
-        Next
+        ' 變數名稱都以小寫存放 (Set_var)
+        Dim value As String = Nothing
+        If user_var.TryGetValue(name.ToLower, value) Then Return value
         Return m.Value
     End Function
 
