@@ -1,7 +1,7 @@
 #!/usr/bin/env python3
 """Stand-in file host for trying and testing upload scripts (real file hosts cannot be reached here).
 
-    python3 stubs/filehost.py PORT [id:pw ...]
+    python3 stubs/filehost.py PORT [id:pw ...] [--proxy id:pw]
 
 Listens on 127.0.0.1:PORT. GET /?account=ID is the front page: an upload form with a fresh
 one-time token, naming the account when one is given. POST /login (id, pw) checks the
@@ -9,13 +9,19 @@ accounts given on the command line and sets a session cookie. POST /upload (mult
 token, account, desc, file) needs a valid token, and a logged-in cookie for the account when
 the form names one; it stores the file and answers with a download link (GET /d/KEY/NAME,
 the same bytes back) and a delete link (GET /del/KEY/SECRET, removes the file).
+It also serves as a proxy: a request in proxy form (an absolute URL in the request line) is
+served like any other, and, when --proxy id:pw is given, answered 407 unless it carries that
+account as Basic Proxy-Authorization.
 """
+import base64
 import secrets
 import sys
 from http.server import BaseHTTPRequestHandler, ThreadingHTTPServer
-from urllib.parse import parse_qs, quote, unquote, urlsplit
+from urllib.parse import parse_qs, quote, unquote, urlsplit, urlunsplit
 
-ACCOUNTS = dict(a.split(":", 1) for a in sys.argv[2:])
+ARGS = sys.argv[2:]
+PROXY = ARGS.pop(ARGS.index("--proxy") + 1) if "--proxy" in ARGS else None
+ACCOUNTS = dict(a.split(":", 1) for a in ARGS if a != "--proxy")
 TOKENS = set()
 SESSIONS = {}  # cookie value -> account
 FILES = {}  # key -> (name, bytes, delete secret)
@@ -54,7 +60,24 @@ class Handler(BaseHTTPRequestHandler):
                 return SESSIONS.get(value)
         return None
 
+    def proxy_refused(self):
+        """Takes a request in proxy form back to its path; True when it lacks the proxy account."""
+        if not self.path.startswith("http://"):
+            return False
+        url = urlsplit(self.path)
+        self.path = urlunsplit(("", "", url.path, url.query, ""))
+        if PROXY and self.headers.get("Proxy-Authorization") != "Basic " + base64.b64encode(PROXY.encode()).decode():
+            self.close_connection = True
+            self.reply(407, "<html><body>proxy account needed</body></html>\n",
+                       headers=[("Proxy-Authenticate", 'Basic realm="filehost"')])
+            return True
+        if PROXY:
+            self.log_message("as proxy account %s", PROXY.split(":", 1)[0])
+        return False
+
     def do_GET(self):
+        if self.proxy_refused():
+            return
         url = urlsplit(self.path)
         path = [unquote(p) for p in url.path.split("/")[1:]]
         if url.path == "/":
@@ -75,6 +98,8 @@ class Handler(BaseHTTPRequestHandler):
 
     def do_POST(self):
         body = self.rfile.read(int(self.headers.get("Content-Length") or 0))
+        if self.proxy_refused():
+            return
         if self.path == "/login":
             form = {k: v[0] for k, v in parse_qs(body.decode()).items()}
             user = form.get("id", "")

@@ -15,11 +15,11 @@ Public Class UploadTests
         listener.Stop()
     End Function
 
-    ''' <summary>The stand-in file host, with one account, and filehost.gdl pointed at it.</summary>
-    Private Shared Function HostScript() As String
+    ''' <summary>The stand-in file host, with one account and the proxy account pu:pp, and filehost.gdl pointed at it by that name.</summary>
+    Private Shared Function HostScript(Optional ByVal name As String = "127.0.0.1") As String
         If host Is Nothing Then
             port = FreePort()
-            host = Process.Start(New ProcessStartInfo("python3", """" & Path.Combine(Ui.Top, "stubs", "filehost.py") & """ " & port & " bob:secret") With {.UseShellExecute = False, .RedirectStandardError = True})
+            host = Process.Start(New ProcessStartInfo("python3", """" & Path.Combine(Ui.Top, "stubs", "filehost.py") & """ " & port & " bob:secret --proxy pu:pp") With {.UseShellExecute = False, .RedirectStandardError = True})
             host.BeginErrorReadLine()
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() host.Kill()
             Ui.WaitFor(Function()
@@ -32,7 +32,7 @@ Public Class UploadTests
                            End Try
                        End Function, 10)
         End If
-        Return Script(Regex.Replace(File.ReadAllText(Path.Combine(Ui.Top, "stubs", "filehost.gdl")), "http://127\.0\.0\.1:\d+", "http://127.0.0.1:" & port))
+        Return Script(Regex.Replace(File.ReadAllText(Path.Combine(Ui.Top, "stubs", "filehost.gdl")), "http://127\.0\.0\.1:\d+", "http://" & name & ":" & port))
     End Function
 
     Private Shared Function Script(ByVal text As String) As String
@@ -84,6 +84,18 @@ Public Class UploadTests
                         Assert.True(Ui.WaitFor(Function() row.Tag.ToString = "98754", 5))
                         Assert.Equal("", upl_idpw(1))
                         Assert.Equal(0, speed_(1))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnUploadThroughAProxyWithAnAccountEndsWithItsLinks()
+        Ui.WithMain(Sub(main)
+                        ' Only the proxy knows filehost.test; the file is streamed, so the account must go with the first try.
+                        Dim script_ = HostScript("filehost.test")
+                        Dim row = Ui.Row("0001", DataFile(300000), 4, "bob:secret", script_, proxy:="127.0.0.1:" & port & "@pu:pp")
+                        main.不閃的listview1.Items.Add(row)
+                        Assert.True(Ui.WaitFor(Function() main.不閃的listview3.Items.Count = 1 Or row.ImageIndex = 2, 60))
+                        Assert.Matches("^http://filehost\.test:\d+/d/\w+/data300000\.bin\^http://filehost\.test:\d+/del/", row.SubItems(6).Text)
                     End Sub)
     End Sub
 
