@@ -238,9 +238,11 @@ Partial Public Class up_
             m_Request.Timeout = m_max_timeout * 1000
             If _ProxyUrl <> "" Then
                 Dim proxy As New WebProxy(_ProxyUrl, _Port)
-                If _Proxy_id <> "" Then proxy.Credentials = New NetworkCredential(_Proxy_id, _Proxy_pw)
-                ' 帳密隨請求本身送出: 串流上傳的檔案無法在 407 之後重送
-                If _Proxy_id <> "" Then m_Request.Headers("Proxy-Authorization") = "Basic " & Convert.ToBase64String(Encoding.UTF8.GetBytes(_Proxy_id & ":" & _Proxy_pw))
+                If _Proxy_id <> "" Then
+                    proxy.Credentials = New NetworkCredential(_Proxy_id, _Proxy_pw)
+                    ' 帳密隨請求本身送出: 串流上傳的檔案無法在 407 之後重送
+                    m_Request.Headers("Proxy-Authorization") = "Basic " & Convert.ToBase64String(Encoding.UTF8.GetBytes(_Proxy_id & ":" & _Proxy_pw))
+                End If
                 m_Request.Proxy = proxy
             End If
             For Each h As String In user_header_.Split(New Char() {vbLf}, StringSplitOptions.RemoveEmptyEntries)

@@ -50,8 +50,8 @@ Public Class UploadTests
     End Function
 
     ''' <summary>Queues a ready row and pumps until the condition on the main window holds.</summary>
-    Private Shared Function Upload(ByVal main As Form1, ByVal file_ As String, ByVal account As String, ByVal script_ As String, ByVal until As Func(Of ListViewItem, Boolean)) As ListViewItem
-        Dim row = Ui.Row("0001", file_, 4, account, script_)
+    Private Shared Function Upload(ByVal main As Form1, ByVal file_ As String, ByVal account As String, ByVal script_ As String, ByVal until As Func(Of ListViewItem, Boolean), Optional ByVal proxy As String = "") As ListViewItem
+        Dim row = Ui.Row("0001", file_, 4, account, script_, proxy:=proxy)
         main.不閃的listview1.Items.Add(row)
         Assert.True(Ui.WaitFor(Function() until(row), 60), "the upload did not end")
         Return row
@@ -92,9 +92,7 @@ Public Class UploadTests
         Ui.WithMain(Sub(main)
                         ' Only the proxy knows filehost.test; the file is streamed, so the account must go with the first try.
                         Dim script_ = HostScript("filehost.test")
-                        Dim row = Ui.Row("0001", DataFile(300000), 4, "bob:secret", script_, proxy:="127.0.0.1:" & port & "@pu:pp")
-                        main.不閃的listview1.Items.Add(row)
-                        Assert.True(Ui.WaitFor(Function() main.不閃的listview3.Items.Count = 1 Or row.ImageIndex = 2, 60))
+                        Dim row = Upload(main, DataFile(300000), "bob:secret", script_, Function(r) main.不閃的listview3.Items.Count = 1 Or r.ImageIndex = 2, "127.0.0.1:" & port & "@pu:pp")
                         Assert.Matches("^http://filehost\.test:\d+/d/\w+/data300000\.bin\^http://filehost\.test:\d+/del/", row.SubItems(6).Text)
                     End Sub)
     End Sub
