@@ -134,20 +134,21 @@ Partial Public Class Form1
             stream5.Close()
         End If
         Dim strFile As String = Application.StartupPath & "\Welretro.ini"
-        m_max_up_count = GetINI("Connect", "max_up_count", "", strFile)
-        m_max_Retry = GetINI("Connect", "max_Retry", "", strFile)
-        m_max_timeout = GetINI("Connect", "max_timeout", "", strFile)
-        m_retry_time = GetINI("Connect", "retry_time", "", strFile)
-        auto_re_up_time = GetINI("Connect", "auto_re_up_time", "", strFile)
+        ' Val gives 0 for a missing key, which the range checks below reset to the lower bound.
+        m_max_up_count = Val(GetINI("Connect", "max_up_count", "", strFile))
+        m_max_Retry = Val(GetINI("Connect", "max_Retry", "", strFile))
+        m_max_timeout = Val(GetINI("Connect", "max_timeout", "", strFile))
+        m_retry_time = Val(GetINI("Connect", "retry_time", "", strFile))
+        auto_re_up_time = Val(GetINI("Connect", "auto_re_up_time", "", strFile))
         default_upl = GetINI("General", "default_upl", "", strFile)
 
         Dim tempwidth() As String = GetINI("Window", "up_colwidth", "", strFile).Split(",")
         Dim tempwidth2() As String = GetINI("Window", "data_colwidth", "", strFile).Split(",")
         ' The stored string has one more part than there are columns because of the trailing
-        ' comma. Only indexes 0 to 14 are used.
+        ' comma. Only indexes 0 to 14 are used; a missing key or part keeps the designer width.
         For i As Integer = 0 To 14
-            不閃的listview1.Columns(i).Width = CInt(tempwidth(i))
-            不閃的listview3.Columns(i).Width = CInt(tempwidth2(i))
+            If i < tempwidth.Length AndAlso tempwidth(i) <> "" Then 不閃的listview1.Columns(i).Width = CInt(tempwidth(i))
+            If i < tempwidth2.Length AndAlso tempwidth2(i) <> "" Then 不閃的listview3.Columns(i).Width = CInt(tempwidth2(i))
         Next
 
         Dim myTestWidth, myTestHeight As Integer

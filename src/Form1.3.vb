@@ -27,8 +27,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                 Next
             End If
 
-            ' If no row has this name, the cached index is left as it was. The lookup below then
-            ' fails, and the catch drops the message.
+            ' If no row has this name (it has moved to the completed list), the message is
+            ' dropped, so no other row takes it.
             If 不閃的listview1.Items.Item(row_thread(image_index)).SubItems(0).Text <> item_name Then
                 For Each byName As ListViewItem In 不閃的listview1.Items
                     If byName.SubItems(0).Text = item_name Then
@@ -36,6 +36,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                         Exit For
                     End If
                 Next
+                If 不閃的listview1.Items.Item(row_thread(image_index)).SubItems(0).Text <> item_name Then Exit Sub
             End If
 
             If Regex.IsMatch(str, "圖糾片") Then
@@ -95,9 +96,9 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
         End Try
     End Sub
     Private Sub BackgroundWorker3_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
-        ' DoWork runs off the UI thread but reads and writes the list views. Turning the check off
-        ' stops those accesses from throwing.
-        Control.CheckForIllegalCrossThreadCalls = False
+        ' DoWork starts off the UI thread but reads and writes the list views, so the pass runs on
+        ' the UI thread, in turn with the clicks, BackgroundWorker4 and the upload threads' reports.
+        If InvokeRequired Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf BackgroundWorker3_DoWork), sender, e) : Return
         If BackgroundWorker3.CancellationPending = True Then Return
         If HttpUtility.HtmlDecode("&#20879;&#114;&#122;&#19978;&#20659;&#22120;") <> Me.Text Then ToolStripButton1_Click(sender, Nothing)
 
@@ -158,40 +159,49 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                             Else
                                 up_a.filesize = 0
                             End If
-                            If byName.SubItems(7).Text <> "" Then
-                                ' The account is "id:pw". Only the first two fields are kept, so
-                                ' text after a second colon is dropped.
-                                Dim id_pw() As String = byName.SubItems(7).Text.Split(CChar(":"))
-                                up_a.id = id_pw(0)
-                                up_a.pw = id_pw(1)
-                            End If
-                            up_a.file1 = byName.SubItems(8).Text
-                            ' Marking the row as image 0 keeps later passes from starting it
-                            ' again.
-                            byName.ImageIndex = 0 '改變listview
-                            canel_thread(i) = False
+                            Try
+                                If byName.SubItems(7).Text <> "" Then
+                                    ' The account is "id:pw". Only the first two fields are kept, so
+                                    ' text after a second colon is dropped.
+                                    Dim id_pw() As String = byName.SubItems(7).Text.Split(CChar(":"))
+                                    up_a.id = id_pw(0)
+                                    up_a.pw = id_pw(1)
+                                End If
+                                up_a.file1 = byName.SubItems(8).Text
+                                ' Marking the row as image 0 keeps later passes from starting it
+                                ' again.
+                                byName.ImageIndex = 0 '改變listview
+                                canel_thread(i) = False
 
-                            ' The row records which slot is uploading it.
-                            byName.Tag = i
+                                ' The row records which slot is uploading it.
+                                byName.Tag = i
 
-                            up_a.use_thread = i
-                            ' Clears the result columns left over from an earlier run of this row.
-                            byName.SubItems(3).Text = ""
-                            byName.SubItems(4).Text = ""
-                            byName.SubItems(5).Text = ""
-                            byName.SubItems(6).Text = ""
-                            If Regex.IsMatch(byName.SubItems(10).Text, "[:]{1}") And Not Regex.IsMatch(byName.SubItems(10).Text, "@") Then ' 判斷有沒有加入proxy動動
-                                collection = Regex.Matches(byName.SubItems(10).Text, "([^:]+):([^\s]+)")
-                                up_a._ProxyUrl = collection(0).Groups(1).ToString
-                                up_a._Port = CInt(collection(0).Groups(2).ToString)
+                                up_a.use_thread = i
+                                ' Clears the result columns left over from an earlier run of this row.
+                                byName.SubItems(3).Text = ""
+                                byName.SubItems(4).Text = ""
+                                byName.SubItems(5).Text = ""
+                                byName.SubItems(6).Text = ""
+                                If Regex.IsMatch(byName.SubItems(10).Text, "[:]{1}") And Not Regex.IsMatch(byName.SubItems(10).Text, "@") Then ' 判斷有沒有加入proxy動動
+                                    collection = Regex.Matches(byName.SubItems(10).Text, "([^:]+):([^\s]+)")
+                                    up_a._ProxyUrl = collection(0).Groups(1).ToString
+                                    up_a._Port = CInt(collection(0).Groups(2).ToString)
 
-                            ElseIf Regex.IsMatch(byName.SubItems(10).Text, "[:]{1,}") Then
-                                collection = Regex.Matches(byName.SubItems(10).Text, "([^:]+):([^@]+)@([^:]+):([^\s]+)")
-                                up_a._ProxyUrl = collection(0).Groups(1).ToString
-                                up_a._Port = CInt(collection(0).Groups(2).ToString)
-                                up_a._Proxy_id = collection(0).Groups(3).ToString
-                                up_a._Proxy_pw = collection(0).Groups(4).ToString
-                            End If
+                                ElseIf Regex.IsMatch(byName.SubItems(10).Text, "[:]{1,}") Then
+                                    collection = Regex.Matches(byName.SubItems(10).Text, "([^:]+):([^@]+)@([^:]+):([^\s]+)")
+                                    up_a._ProxyUrl = collection(0).Groups(1).ToString
+                                    up_a._Port = CInt(collection(0).Groups(2).ToString)
+                                    up_a._Proxy_id = collection(0).Groups(3).ToString
+                                    up_a._Proxy_pw = collection(0).Groups(4).ToString
+                                End If
+                            Catch ex As Exception
+                                ' A malformed account or proxy fails this row alone, with the reason in
+                                ' its log, and the pass goes on to the next row.
+                                byName.ImageIndex = 11
+                                byName.Tag = "98754"
+                                byName.Name += Now & "^無法開始上傳: " & ex.Message & "刕虼"
+                                GoTo ya
+                            End Try
                             up_a.desc = byName.SubItems(11).Text
                             up_a._gdl_path = byName.SubItems(12).Text
                             Dim time_h As Date = Date.Now

@@ -302,10 +302,9 @@ Partial Public Class Form1
             For ii As Integer = 0 To Me.不閃的listview1.SelectedItems.Count - 1
 
                 m_proxy = 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(ii).Index).SubItems(10).Text
-                ' Duplicates are found by substring search over the text built so far. An empty
-                ' proxy matches at 0 and is never added. A proxy already contained in an earlier
-                ' line is also left out.
-                If xx.IndexOf(m_proxy) = -1 Then
+                ' Duplicates are found by comparing whole lines of the text built so far. An empty
+                ' proxy matches the empty last part and is never added.
+                If Array.IndexOf(Split(xx, vbCrLf), m_proxy) = -1 Then
                     xx = xx & m_proxy & vbCrLf
                     Application.DoEvents()
                 End If
@@ -512,10 +511,9 @@ Partial Public Class Form1
     Private Sub BackgroundWorker4_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         Try
 
-            ' This switches off the cross-thread check for every control, not just this list. That
-            ' lets the loop below set ImageIndex from the worker thread without an
-            ' InvalidOperationException under the debugger.
-            Control.CheckForIllegalCrossThreadCalls = False
+            ' The loop below runs on the UI thread, in turn with BackgroundWorker3's pass, so the
+            ' list is never changed from two threads at once.
+            If InvokeRequired Then Invoke(New DoWorkEventHandler(AddressOf BackgroundWorker4_DoWork), sender, e) : Return
 
 
             For Each m_item In 不閃的listview1.Items

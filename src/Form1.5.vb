@@ -424,9 +424,8 @@ Partial Public Class Form1
             Dim check_str As String = ""
             For i = 0 To Me.不閃的listview3.SelectedItems.Count - 1
                 check_str = Me.不閃的listview3.Items.Item(Me.不閃的listview3.SelectedItems.Item(i).Index).SubItems(7).Text
-                ' Duplicates are found by substring search, so a value contained in an earlier
-                ' line is left out too.
-                If Not text_.IndexOf(check_str) > -1 Then
+                ' Duplicates are found by comparing whole lines, so an empty value is left out.
+                If Array.IndexOf(Split(text_, ControlChars.NewLine), check_str) = -1 Then
                     text_ = text_ + check_str + ControlChars.NewLine
                     Application.DoEvents()
                 End If

@@ -28,7 +28,7 @@ Public Class Form6
     Private Sub TreeView1_BeforeExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles TreeView1.BeforeExpand
         Try
             With e.Node
-                If .Text = "System   Volume   Information" Then
+                If .Text = "System Volume Information" Then
                     MessageBox.Show("沒有讀取權限！", "錯誤", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     .Nodes(0).Remove()
                     Exit Sub
@@ -87,6 +87,8 @@ Public Class Form6
                 End With
             Next
         Catch ex As Exception
+            ' A drive that is not ready is told by the caller's message.
+            Throw
         End Try
     End Sub
 

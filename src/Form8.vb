@@ -26,8 +26,8 @@ Public Class Form8
             ' Each match is "name:value" with no whitespace in the value. Groups(0) is the whole
             ' match, so the listed account keeps both parts, trimmed of leading line breaks.
             col = System.Text.RegularExpressions.Regex.Matches(Form2.TextBox1.Text, "([^:]+):([^\s]+)")
-            ' Accounts are listed only when the text holds two or more matches.
-            If col.Count > 1 Then
+            ' Every match is listed, a single account too.
+            If col.Count > 0 Then
                 For icols As Integer = 0 To col.Count - 1
                     Me.ListBox3.Items.Add(col(icols).Groups(0).ToString.Trim)
                 Next
@@ -295,8 +295,9 @@ Public Class Form8
                 listviewitem_.ImageIndex = image_index
                 listviewitem_.SubItems.Add(preview_item.SubItems.Item(0).Text)
                 ' The size is read from disk now. The "#" format prints nothing for a zero-length
-                ' file.
-                listviewitem_.SubItems.Add(Format(Val(My.Computer.FileSystem.GetFileInfo(preview_item.SubItems.Item(2).Text).Length), "###,###,###,###,###"))
+                ' file, or for one that is no longer there (its upload then fails on its own row).
+                Dim info As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(preview_item.SubItems.Item(2).Text)
+                listviewitem_.SubItems.Add(Format(Val(If(info.Exists, info.Length, 0)), "###,###,###,###,###"))
                 ' The positions are 0 number, 1 name, 2 size, 7 account, 8 path, 9-10 scheduling,
                 ' 11 remark and 12 Form2.gdl_path_, 15 columns in all. Keep the blank columns in
                 ' place.

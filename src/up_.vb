@@ -366,7 +366,7 @@ Partial Public Class up_
                 ElseIf Mid(VcodeNum, x1, 1) = "a" Then
                     vCode_ &= arrABC_(Int(25 * Rnd()))
                 ElseIf Mid(VcodeNum, x1, 1) = "n" Then
-                    vCode_ &= arr_(Int(9 * Rnd()))
+                    vCode_ &= arr_(Int(10 * Rnd()))
                 ElseIf Mid(VcodeNum, x1, 1) = "x" Then
                     vCode_ &= arr(Int(60 * Rnd()))
                 End If

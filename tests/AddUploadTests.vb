@@ -68,6 +68,8 @@ Public Class AddUploadTests
                                                          Assert.Equal(2, f8.ListBox3.Items.Count)
                                                          ' 循序配置: two files for each account, in order.
                                                          GetType(Form8).GetMethod("LinkLabel1_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f8, New Object() {f8.LinkLabel1, Nothing})
+                                                         ' A file that has gone before 配置確定 is still queued, with a blank size.
+                                                         File.Delete(files(2))
                                                          f8.Button2.PerformClick()
                                                      End Sub)
                         AddUpload(main, files, "alice:pa" & vbCrLf & "bob:pb", "/tmp/host.gdl", Sub(f2)
@@ -79,6 +81,7 @@ Public Class AddUploadTests
                         Assert.Equal(New String() {"alice:pa|" & files(0), "alice:pa|" & files(1), "bob:pb|" & files(2)}, _
                                      main.不閃的listview1.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(7).Text & "|" & r.SubItems(8).Text).ToArray())
                         Assert.True(main.不閃的listview1.Items.Cast(Of ListViewItem).All(Function(r) r.ImageIndex = 3 And r.SubItems(12).Text = "/tmp/host.gdl" And r.SubItems(11).Text = "my files"))
+                        Assert.Equal("", main.不閃的listview1.Items(2).SubItems(2).Text)
                     End Sub)
     End Sub
 

@@ -37,6 +37,18 @@ Public Class MainWindowTests
                    Finally
                        Ui.CloseMain()
                    End Try
+
+                   ' A start with no Welretro.ini gets the lower bounds and the designer widths.
+                   File.Delete(Path.Combine(Ui.Dir, "Welretro.ini"))
+                   Ui.NewProcess()
+                   main = Ui.StartMain()
+                   Try
+                       Assert.True(main.Timer4.Enabled)
+                       Assert.Equal(30, m_max_timeout)
+                       Assert.Equal(130, main.不閃的listview1.Columns(1).Width)
+                   Finally
+                       Ui.CloseMain()
+                   End Try
                End Sub)
     End Sub
 

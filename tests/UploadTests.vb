@@ -65,7 +65,18 @@ Public Class UploadTests
     Public Sub AFileUploadedWithFilehostGdlEndsWithItsLinks()
         Ui.WithMain(Sub(main)
                         Dim data = DataFile(300000)
+                        ' Rows whose account or proxy cannot be read fail alone, and the next row still starts.
+                        Dim no_colon = Ui.Row("0002", data, 4, "bob", HostScript())
+                        Dim bad_port = Ui.Row("0003", data, 4, "", HostScript(), proxy:="127.0.0.1:port")
+                        main.不閃的listview1.Items.AddRange(New ListViewItem() {no_colon, bad_port})
                         Dim row = Upload(main, data, "bob:secret", HostScript(), Function(r) main.不閃的listview3.Items.Count = 1)
+                        Assert.Equal(11, no_colon.ImageIndex)
+                        Assert.Equal(11, bad_port.ImageIndex)
+                        Assert.Contains(Log(bad_port), Function(l) l.Contains("刕") And l.Contains("無法開始上傳"))
+                        ' A late report for the moved row does not land on the row now at the slot's cached index.
+                        main.row_thread(1) = 0
+                        main.ChangeTextBoxText("0001龘1龘3龘50%")
+                        Assert.Equal("", no_colon.SubItems(3).Text)
                         Assert.Same(row, main.不閃的listview3.Items(0))
                         Assert.Equal(1, row.ImageIndex)
                         Dim links() As String = row.SubItems(6).Text.Split("^"c)
