@@ -1,6 +1,5 @@
 Imports System.Web
 Imports System.Runtime.InteropServices
-Imports mshtml
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

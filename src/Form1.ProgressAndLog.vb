@@ -2,7 +2,6 @@ Imports System.Threading
 Imports System.Web
 Imports System.Text.RegularExpressions
 Imports System.Text.Encoding
-Imports WindowsApplication1.ACSHttpLib.HttpUtils
 
 Partial Public Class Form1 : Inherits System.Windows.Forms.Form
 

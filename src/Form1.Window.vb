@@ -73,7 +73,7 @@ Partial Public Class Form1
             WriteINI("General", "default_upl", default_upl, strFile)
             WriteINI("Window", "Main_Width", Size.Width, strFile)
             WriteINI("Window", "Main_Height", Size.Height, strFile)
-            Dim myCounter, tempwidth, tempwidth2 As String
+            Dim tempwidth, tempwidth2 As String
             tempwidth = ""
             tempwidth2 = ""
             ' Each list stores 15 column widths as one string with a trailing comma. For example,
