@@ -30,7 +30,7 @@ Partial Public Class Form1
             ' Running threads are asked to stop before any of them is aborted.
             For i = 1 To m_max_up_count
                 If thread(i).IsAlive = True Then
-                    canel_thread(i) = True
+                    cancel_thread(i) = True
                 End If
             Next
             ' Pump messages and wait 100 ms so threads can see their flag. Only threads still
@@ -335,7 +335,7 @@ Partial Public Class Form1
             Else
                 ' The pending list is empty here. If shutdown was requested, Windows is told to
                 ' shut down in 15 seconds and the form closes.
-                If shoutdown = True Then
+                If shutdown = True Then
                     Shell("shutdown -s -t 15", AppWinStyle.MinimizedFocus)
                     ' This is set before Close, so it is already true while the form closes.
                     close_pc = True

@@ -12,15 +12,15 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
             Dim sp() As String = str.Split("龘")
             Dim item_name As String = sp(0)
 
-            Dim image_index As Integer = sp(1)
+            Dim slot As Integer = sp(1)
             Dim col As Integer = sp(2)
             ' The cached row in row_thread goes stale when finished rows move to the completed
             ' list. If it is out of range or names another file, the row is found again by its
             ' first column.
-            If Val(row_thread(image_index)) > 不閃的listview1.Items.Count - 1 Then
+            If row_thread(slot) > 不閃的listview1.Items.Count - 1 Then
                 For Each byName As ListViewItem In 不閃的listview1.Items
                     If byName.SubItems(0).Text = item_name Then
-                        row_thread(image_index) = byName.Index
+                        row_thread(slot) = byName.Index
                         Exit For
                     End If
                 Next
@@ -28,27 +28,27 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
 
             ' If no row has this name (it has moved to the completed list), the message is
             ' dropped, so no other row takes it.
-            If 不閃的listview1.Items.Item(row_thread(image_index)).SubItems(0).Text <> item_name Then
+            If 不閃的listview1.Items.Item(row_thread(slot)).SubItems(0).Text <> item_name Then
                 For Each byName As ListViewItem In 不閃的listview1.Items
                     If byName.SubItems(0).Text = item_name Then
-                        row_thread(image_index) = byName.Index
+                        row_thread(slot) = byName.Index
                         Exit For
                     End If
                 Next
-                If 不閃的listview1.Items.Item(row_thread(image_index)).SubItems(0).Text <> item_name Then Exit Sub
+                If 不閃的listview1.Items.Item(row_thread(slot)).SubItems(0).Text <> item_name Then Exit Sub
             End If
 
             If Regex.IsMatch(str, "圖糾片") Then
-                不閃的listview1.Items.Item(row_thread(image_index)).ImageIndex = col
+                不閃的listview1.Items.Item(row_thread(slot)).ImageIndex = col
 
             ElseIf Regex.IsMatch(str, "線糾程") Then
-                不閃的listview1.Items.Item(row_thread(image_index)).Tag = "98754"
+                不閃的listview1.Items.Item(row_thread(slot)).Tag = "98754"
             ElseIf Regex.IsMatch(str, "虼") Then
                 ' The "虼" branch appends a log entry, stored as "time^text虼", to the row's Name.
                 ' The Name collects the file's whole log.
-                Dim listview_hahah As ListViewItem = 不閃的listview1.Items(row_thread(image_index))
-                listview_hahah.Name += sp(3)
-                If TabControl1.TabPages(0).CanFocus And 不閃的listview1.SelectedItems(0).Index = row_thread(image_index) Then
+                Dim row As ListViewItem = 不閃的listview1.Items(row_thread(slot))
+                row.Name += sp(3)
+                If TabControl1.TabPages(0).CanFocus And 不閃的listview1.SelectedItems(0).Index = row_thread(slot) Then
                     Dim t() As String = sp(3).Split("虼")
                     Dim Regex1 As Regex = New Regex("([^\^]+)\^([^\^]+)")
                     Dim collection As MatchCollection = Regex1.Matches(t(0))
@@ -79,7 +79,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                 End If
 
             Else
-                不閃的listview1.Items.Item(row_thread(image_index)).SubItems(col).Text = sp(3)
+                不閃的listview1.Items.Item(row_thread(slot)).SubItems(col).Text = sp(3)
             End If
 
         Catch ex As System.Exception
@@ -130,17 +130,17 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                             ' When one_used is set, a row is skipped if its path-and-account key
                             ' is already held by a slot. Only slots 1 to 5 are checked.
                             If one_used And byName.SubItems(7).Text <> "" Then
-                                Dim t_ As Boolean = False
+                                Dim slot_busy As Boolean = False
                                 For ii As Integer = 1 To 5
 
                                     If upl_idpw(ii) = byName.SubItems(12).Text & byName.SubItems(7).Text Then
-                                        t_ = True
+                                        slot_busy = True
                                         Exit For
                                     End If
                                 Next
 
                                 ' Skips this row and goes on to the next one.
-                                If t_ Then GoTo ya
+                                If slot_busy Then GoTo next_row
 
                             End If
 
@@ -162,7 +162,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                                 If byName.SubItems(7).Text <> "" Then
                                     ' The account is "id:pw". Only the first two fields are kept, so
                                     ' text after a second colon is dropped.
-                                    Dim id_pw() As String = byName.SubItems(7).Text.Split(CChar(":"))
+                                    Dim id_pw() As String = byName.SubItems(7).Text.Split(":"c)
                                     up_a.id = id_pw(0)
                                     up_a.pw = id_pw(1)
                                 End If
@@ -170,7 +170,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                                 ' Marking the row as image 0 keeps later passes from starting it
                                 ' again.
                                 byName.ImageIndex = 0 '改變listview
-                                canel_thread(i) = False
+                                cancel_thread(i) = False
 
                                 ' The row records which slot is uploading it.
                                 byName.Tag = i
@@ -199,7 +199,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                                 byName.ImageIndex = 11
                                 byName.Tag = "98754"
                                 byName.Name += Now & "^無法開始上傳: " & ex.Message & "刕虼"
-                                GoTo ya
+                                GoTo next_row
                             End Try
                             up_a.desc = byName.SubItems(11).Text
                             up_a._gdl_path = byName.SubItems(12).Text
@@ -224,7 +224,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                             ' The schedule column is "x@start@end", and fields 1 and 2 are
                             ' compared as numbers with getTime2(Now). Both ends of the window are
                             ' included.
-                            Dim date_array() As String = byName.SubItems(9).Text.Split(CChar("@"))
+                            Dim date_array() As String = byName.SubItems(9).Text.Split("@"c)
                             If Val(getTime2(Now)) >= Val(date_array(1)) And Val(getTime2(Now)) <= Val(date_array(2)) Then
                                 ' Inside the window, the row becomes ready (image 4) and is
                                 ' started on a later pass.
@@ -241,7 +241,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                             End If
 
                         End If
-ya:
+next_row:
                     Next
 
                     ' If this pass neither started nor released a row, the whole run stops, and
@@ -350,7 +350,7 @@ ya:
             If e.KeyCode = Keys.Up Then
                 If itemF.Index > 0 Then move_int = itemF.Index - 1 Else Exit Sub
             ElseIf e.KeyCode = Keys.Down Then
-                If itemF.Index <> Val(不閃的listview1.Items.Count - 1) Then move_int = itemF.Index + 1 Else Exit Sub
+                If itemF.Index <> 不閃的listview1.Items.Count - 1 Then move_int = itemF.Index + 1 Else Exit Sub
             Else
                 Exit Sub
             End If
@@ -401,7 +401,7 @@ ya:
             If e.KeyCode = Keys.Up Then
                 If itemF.Index > 0 Then move_int = itemF.Index - 1 Else Exit Sub
             ElseIf e.KeyCode = Keys.Down Then
-                If itemF.Index <> Val(不閃的listview3.Items.Count - 1) Then move_int = itemF.Index + 1 Else Exit Sub
+                If itemF.Index <> 不閃的listview3.Items.Count - 1 Then move_int = itemF.Index + 1 Else Exit Sub
             Else
                 Exit Sub
             End If

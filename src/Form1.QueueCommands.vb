@@ -72,7 +72,7 @@ Partial Public Class Form1
             ' chance to end by itself. Only threads still alive after that are aborted.
             For c = 1 To m_max_up_count
                 If thread(c).IsAlive = True Then
-                    canel_thread(c) = True
+                    cancel_thread(c) = True
                 End If
             Next
             Application.DoEvents()
@@ -86,12 +86,12 @@ Partial Public Class Form1
             Threading.Thread.Sleep(50)
             ' Active items (0 or 4) become stopped (3). The tag "98754" marks them as having no
             ' thread slot, so the per-item stop skips them later.
-            For Each m_item In 不閃的listview1.Items
+            For Each m_item As ListViewItem In 不閃的listview1.Items
 
 
-                If CType(m_item, ListViewItem).ImageIndex = 0 Or CType(m_item, ListViewItem).ImageIndex = 4 Then
-                    CType(m_item, ListViewItem).ImageIndex = 3
-                    CType(m_item, ListViewItem).Tag = "98754"
+                If m_item.ImageIndex = 0 Or m_item.ImageIndex = 4 Then
+                    m_item.ImageIndex = 3
+                    m_item.Tag = "98754"
                 End If
             Next
 
@@ -109,9 +109,9 @@ Partial Public Class Form1
 
         Try
             不閃的listview1.BeginUpdate()
-            For Each m_item In Me.不閃的listview1.Items
+            For Each m_item As ListViewItem In Me.不閃的listview1.Items
 
-                CType(m_item, ListViewItem).Selected = True
+                m_item.Selected = True
 
             Next m_item
             不閃的listview1.EndUpdate()
@@ -127,15 +127,15 @@ Partial Public Class Form1
             If Timer4.Enabled = False Then
                 Timer4.Enabled = True
             End If
-            For Each m_item In 不閃的listview1.SelectedItems
+            For Each m_item As ListViewItem In 不閃的listview1.SelectedItems
                 ' Items that are already 0 or 4 are left as they are. An item at 5 also loses its
                 ' column 9 text before being queued as 4.
-                If CType(m_item, ListViewItem).ImageIndex = 0 Or CType(m_item, ListViewItem).ImageIndex = 4 Then
-                ElseIf CType(m_item, ListViewItem).ImageIndex = 5 Then
-                    CType(m_item, ListViewItem).SubItems(9).Text = ""
-                    CType(m_item, ListViewItem).ImageIndex = 4
+                If m_item.ImageIndex = 0 Or m_item.ImageIndex = 4 Then
+                ElseIf m_item.ImageIndex = 5 Then
+                    m_item.SubItems(9).Text = ""
+                    m_item.ImageIndex = 4
                 Else
-                    CType(m_item, ListViewItem).ImageIndex = 4
+                    m_item.ImageIndex = 4
                 End If
             Next
             If BackgroundWorker3.IsBusy = True Then
@@ -153,32 +153,32 @@ Partial Public Class Form1
         Dim index As Integer
         Try
 
-            For Each m_item In Me.不閃的listview1.SelectedItems
-                If CType(m_item, ListViewItem).ImageIndex = 0 Then
-                    CType(m_item, ListViewItem).ImageIndex = 3
+            For Each m_item As ListViewItem In Me.不閃的listview1.SelectedItems
+                If m_item.ImageIndex = 0 Then
+                    m_item.ImageIndex = 3
                     ' For a running item, Tag holds its thread slot number, which is used here as
-                    ' the index into canel_thread.
-                    canel_thread(不閃的listview1.Items.Item(CType(m_item, ListViewItem).Index).Tag) = True
+                    ' the index into cancel_thread.
+                    cancel_thread(m_item.Tag) = True
 
-                ElseIf CType(m_item, ListViewItem).ImageIndex = 4 Then
-                    CType(m_item, ListViewItem).ImageIndex = 3
-                ElseIf CType(m_item, ListViewItem).ImageIndex = 5 Then
-                    CType(m_item, ListViewItem).ImageIndex = 3
-                    CType(m_item, ListViewItem).SubItems(9).Text = ""
+                ElseIf m_item.ImageIndex = 4 Then
+                    m_item.ImageIndex = 3
+                ElseIf m_item.ImageIndex = 5 Then
+                    m_item.ImageIndex = 3
+                    m_item.SubItems(9).Text = ""
 
                 End If
             Next m_item
-            ' This pause lets the flagged threads notice canel_thread before the abort below.
+            ' This pause lets the flagged threads notice cancel_thread before the abort below.
             Application.DoEvents()
             Threading.Thread.Sleep(100)
 
-            For Each m_item In 不閃的listview1.SelectedItems
+            For Each m_item As ListViewItem In 不閃的listview1.SelectedItems
                 ' Tag is a String, so this comparison is late-bound. "98754" fails it, which means
                 ' only items that still hold a slot number are aborted and then re-tagged.
-                If CType(m_item, ListViewItem).Tag < 500 Then
-                    index = 不閃的listview1.Items.Item(CType(m_item, ListViewItem).Index).Tag
+                If m_item.Tag < 500 Then
+                    index = m_item.Tag
                     thread(index).Abort()
-                    不閃的listview1.Items.Item(CType(m_item, ListViewItem).Index).Tag = "98754"
+                    m_item.Tag = "98754"
                 End If
             Next
 
@@ -193,10 +193,10 @@ Partial Public Class Form1
 
         Try
 
-            For Each m_item In Me.不閃的listview1.SelectedItems
+            For Each m_item As ListViewItem In Me.不閃的listview1.SelectedItems
                 ' Items with icon 0 are never removed by this command.
-                If CType(m_item, ListViewItem).ImageIndex <> 0 Then
-                    CType(m_item, ListViewItem).Remove()
+                If m_item.ImageIndex <> 0 Then
+                    m_item.Remove()
                 End If
             Next m_item
             不閃的listview1.Update()
@@ -219,18 +219,18 @@ Partial Public Class Form1
             If BackgroundWorker3.IsBusy = True Then
                 BackgroundWorker3.CancelAsync()
             End If
-            For Each m_item In Me.不閃的listview1.Items
+            For Each m_item As ListViewItem In Me.不閃的listview1.Items
                 ' All items that are 0, 4 or 5 are shown as stopped before their threads are
                 ' cancelled, and then the whole list is cleared.
-                If CType(m_item, ListViewItem).ImageIndex = 0 Or CType(m_item, ListViewItem).ImageIndex = 4 Or CType(m_item, ListViewItem).ImageIndex = 5 Then
+                If m_item.ImageIndex = 0 Or m_item.ImageIndex = 4 Or m_item.ImageIndex = 5 Then
 
-                    CType(m_item, ListViewItem).ImageIndex = 3
+                    m_item.ImageIndex = 3
 
                 End If
             Next
             For c = 1 To m_max_up_count
                 If thread(c).IsAlive = True Then
-                    canel_thread(c) = True
+                    cancel_thread(c) = True
                 End If
             Next
             Application.DoEvents()
@@ -254,11 +254,11 @@ Partial Public Class Form1
         Try
             Dim xx As String = ""
 
-            For Each m_item In Me.不閃的listview1.SelectedItems
+            For Each m_item As ListViewItem In Me.不閃的listview1.SelectedItems
 
                 ' Only the text before the first "^" in column 6 is copied. For example, "a^b"
                 ' copies "a".
-                Dim ss() As String = CType(m_item, ListViewItem).SubItems(6).Text.Split(New [Char]() {"^"c})
+                Dim ss() As String = m_item.SubItems(6).Text.Split(New [Char]() {"^"c})
                 xx = xx & ss(0) & vbCrLf
                 Application.DoEvents()
 
@@ -278,11 +278,11 @@ Partial Public Class Form1
         Try
             Dim xx As String = ""
 
-            For Each m_item In Me.不閃的listview1.SelectedItems
+            For Each m_item As ListViewItem In Me.不閃的listview1.SelectedItems
 
-                Dim ss() As String = CType(m_item, ListViewItem).SubItems(6).Text.Split(New [Char]() {"^"c})
+                Dim ss() As String = m_item.SubItems(6).Text.Split(New [Char]() {"^"c})
                 ' Each line has the form column6-part|file name.
-                xx = xx & ss(0) & "|" & CType(m_item, ListViewItem).SubItems(1).Text & vbCrLf
+                xx = xx & ss(0) & "|" & m_item.SubItems(1).Text & vbCrLf
                 Application.DoEvents()
 
             Next m_item
@@ -339,9 +339,9 @@ Partial Public Class Form1
 
         Try
 
-            For Each m_item In Me.不閃的listview1.SelectedItems
+            For Each m_item As ListViewItem In Me.不閃的listview1.SelectedItems
                 ' If any selected item is 0 or 4, only Dialog1 is shown and Form4 is not opened.
-                If CType(m_item, ListViewItem).ImageIndex = 0 Or CType(m_item, ListViewItem).ImageIndex = 4 Then
+                If m_item.ImageIndex = 0 Or m_item.ImageIndex = 4 Then
                     Dialog1.ShowDialog()
                     Exit Sub
                 End If
@@ -351,7 +351,7 @@ Partial Public Class Form1
             ' previous selection's values.
             Form4.ComboBox2.Items.Clear()
             Form4.CheckBox1.Checked = False
-            form4_allrwo = ""
+            form4_allrow = ""
             Form4.Label5.Text = ""
             If 不閃的listview1.SelectedItems.Count = 1 Then
                 If 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(0).Index).SubItems(9).Text <> "" Then
@@ -387,14 +387,14 @@ Partial Public Class Form1
                     Form4.ComboBox2.Items.Add(不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(0).Index).SubItems(10).Text)
                     Form4.ComboBox2.SelectedIndex = 0
                 End If
-                For Each m_item In Form3.ListView2.Items
+                For Each m_item As ListViewItem In Form3.ListView2.Items
 
 
                     ' Each entry is column0@column1, or column0 alone when column 1 is empty.
-                    If CType(m_item, ListViewItem).SubItems(1).Text <> "" Then
-                        Form4.ComboBox2.Items.Add(CType(m_item, ListViewItem).SubItems(0).Text & "@" & CType(m_item, ListViewItem).SubItems(1).Text)
+                    If m_item.SubItems(1).Text <> "" Then
+                        Form4.ComboBox2.Items.Add(m_item.SubItems(0).Text & "@" & m_item.SubItems(1).Text)
                     Else
-                        Form4.ComboBox2.Items.Add(CType(m_item, ListViewItem).SubItems(0).Text)
+                        Form4.ComboBox2.Items.Add(m_item.SubItems(0).Text)
                     End If
 
                 Next m_item
@@ -402,7 +402,7 @@ Partial Public Class Form1
                 Form4.TextBox2.Text = 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(0).Index).SubItems(7).Text
                 Form4.txt_desc.Text = 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(0).Index).SubItems(11).Text
                 Form4.TextBox1.Text = 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(0).Index).SubItems(12).Text
-                form4_allrwo = 不閃的listview1.SelectedItems.Item(0).Index & "@"
+                form4_allrow = 不閃的listview1.SelectedItems.Item(0).Index & "@"
                 Form4.ShowDialog()
             End If
             ' With several items selected, fields show placeholder text instead of a value, and
@@ -414,18 +414,18 @@ Partial Public Class Form1
                 Form4.TextBox1.Text = "維持原設定值"
                 Form4.txt_desc.Text = "維持原設定值"
                 Form4.Label5.Text = "維持原設定值"
-                For Each m_item In Form3.ListView2.Items
+                For Each m_item As ListViewItem In Form3.ListView2.Items
 
 
-                    If CType(m_item, ListViewItem).SubItems(1).Text <> "" Then
-                        Form4.ComboBox2.Items.Add(CType(m_item, ListViewItem).SubItems(0).Text & "@" & CType(m_item, ListViewItem).SubItems(1).Text)
+                    If m_item.SubItems(1).Text <> "" Then
+                        Form4.ComboBox2.Items.Add(m_item.SubItems(0).Text & "@" & m_item.SubItems(1).Text)
                     Else
-                        Form4.ComboBox2.Items.Add(CType(m_item, ListViewItem).SubItems(0).Text)
+                        Form4.ComboBox2.Items.Add(m_item.SubItems(0).Text)
                     End If
 
                 Next m_item
-                For Each m_item In 不閃的listview1.SelectedItems
-                    form4_allrwo = form4_allrwo & CType(m_item, ListViewItem).Index & "@"
+                For Each m_item As ListViewItem In 不閃的listview1.SelectedItems
+                    form4_allrow = form4_allrow & m_item.Index & "@"
                 Next
                 Form4.ShowDialog()
             End If
@@ -459,7 +459,7 @@ Partial Public Class Form1
 
             For c = 1 To m_max_up_count
                 If thread(c).IsAlive = True Then
-                    canel_thread(c) = True
+                    cancel_thread(c) = True
                 End If
             Next
 
@@ -472,12 +472,12 @@ Partial Public Class Form1
                 End If
             Next
 
-            For Each m_item In 不閃的listview1.Items
+            For Each m_item As ListViewItem In 不閃的listview1.Items
 
 
-                If CType(m_item, ListViewItem).ImageIndex = 0 Or CType(m_item, ListViewItem).ImageIndex = 4 Then
-                    CType(m_item, ListViewItem).ImageIndex = 3
-                    CType(m_item, ListViewItem).Tag = "98754"
+                If m_item.ImageIndex = 0 Or m_item.ImageIndex = 4 Then
+                    m_item.ImageIndex = 3
+                    m_item.Tag = "98754"
                 End If
             Next
 
@@ -516,11 +516,11 @@ Partial Public Class Form1
             If InvokeRequired Then Invoke(New DoWorkEventHandler(AddressOf BackgroundWorker4_DoWork), sender, e) : Return
 
 
-            For Each m_item In 不閃的listview1.Items
+            For Each m_item As ListViewItem In 不閃的listview1.Items
                 ' Every item at 2, 11 or 3 is queued as 4. Items that are already 0, 4 or 5 keep
                 ' their state.
-                If CType(m_item, ListViewItem).ImageIndex = 2 Or CType(m_item, ListViewItem).ImageIndex = 11 Or CType(m_item, ListViewItem).ImageIndex = 3 Then
-                    CType(m_item, ListViewItem).ImageIndex = 4
+                If m_item.ImageIndex = 2 Or m_item.ImageIndex = 11 Or m_item.ImageIndex = 3 Then
+                    m_item.ImageIndex = 4
                 End If
             Next m_item
 

@@ -27,7 +27,7 @@ Partial Public Class Form1
             ' aborted in the second pass.
             For counter = 1 To m_max_up_count
                 If thread(counter).IsAlive Then
-                    canel_thread(counter) = True
+                    cancel_thread(counter) = True
                 End If
             Next
             For counter2 = 1 To m_max_up_count
@@ -97,11 +97,11 @@ Partial Public Class Form1
         ' Form1_KeyUp work from any control.
         Me.KeyPreview = True
         For i As Integer = 0 To 9
-            Dim testt As New up_(Me)
+            Dim uploader As New up_(Me)
 
             ' Ten threads are created for indexes 0 to 9, each with its own up_ bound to this
             ' form. None is started here.
-            thread(i) = New Threading.Thread(AddressOf testt.up2)
+            thread(i) = New Threading.Thread(AddressOf uploader.up2)
 
         Next
         '載入下載佇列
@@ -170,7 +170,7 @@ Partial Public Class Form1
         ' These flags and the send buffer are set on every start and are not read from the ini
         ' file.
         auto_save_dl = True
-        shoutdown = False
+        shutdown = False
         auto_re_up = False
         one_used = False
         m_SendBuffer = 8
@@ -198,13 +198,13 @@ Partial Public Class Form1
 
     Public Function GetINI(ByVal Section As String, ByVal AppName As String, _
       ByVal lpDefault As String, ByVal FileName As String) As String
-        Dim xtring As String
+        Dim buffer As String
         ' The API writes a null-terminated value into this 256-character buffer. Anything after
         ' the first null is dropped, so stored values are limited to 255 characters.
-        xtring = New String(" "c, 256)
+        buffer = New String(" "c, 256)
         ' lpDefault is not passed on here. A missing key always comes back as an empty string.
-        GetPrivateProfileString(Section, AppName, "", xtring, Len(xtring), FileName)
-        GetINI = Strings.Left(xtring, InStr(xtring, vbNullChar) - 1)
+        GetPrivateProfileString(Section, AppName, "", buffer, Len(buffer), FileName)
+        GetINI = Strings.Left(buffer, InStr(buffer, vbNullChar) - 1)
     End Function
     Public Function WriteINI(ByVal Section As String, ByVal AppName As String, _
       ByVal lpDefault As String, ByVal FileName As String) As Long

@@ -56,10 +56,10 @@ Public Shared Function SetProcessWorkingSetSize( _
     ''' Threading.Thread. The three arrays hold indexes 0 to 9; the upload slots are 1 to 5.
     ''' </summary>
     Public thread(9) As Thread
-    Public canel_thread(9) As Boolean
+    Public cancel_thread(9) As Boolean
     Public row_thread(9) As Integer
     Public queue_up As Integer
-    Public form4_allrwo As String
+    Public form4_allrow As String
     ''' <summary>
     ''' A ListViewItem can belong to only one ListView at a time. Adding this item to another list
     ''' throws ArgumentException unless it is removed first or a Clone is added instead.

@@ -12,7 +12,7 @@ Public Class Form3
         TextBox1.Text = default_upl
         CheckBox1.Checked = auto_re_up
         CheckBox2.Checked = one_used
-        CheckBox3.Checked = shoutdown
+        CheckBox3.Checked = shutdown
         CheckBox4.Checked = auto_save_dl
         proxy_backup.Clear()
         For Each m_item As ListViewItem In ListView2.Items
@@ -29,7 +29,7 @@ Public Class Form3
         default_upl = TextBox1.Text
         auto_re_up = CheckBox1.Checked
         one_used = CheckBox2.Checked
-        shoutdown = CheckBox3.Checked
+        shutdown = CheckBox3.Checked
         auto_save_dl = CheckBox4.Checked
         ' 自動重新上傳: 每 auto_re_up_time 分鐘由 Timer6 把失敗的檔案放回佇列
         Form1.Timer6.Interval = auto_re_up_time * 60000

@@ -3,8 +3,8 @@ Public Class Form4
     Private Const keep_str As String = "維持原設定值"
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' form4_allrwo 是選取列的索引 "i@j@"
-        Dim rows() As String = Form1.form4_allrwo.Split(New Char() {"@"c}, StringSplitOptions.RemoveEmptyEntries)
+        ' form4_allrow 是選取列的索引 "i@j@"
+        Dim rows() As String = Form1.form4_allrow.Split(New Char() {"@"c}, StringSplitOptions.RemoveEmptyEntries)
         For Each row As String In rows
             Dim m_item As ListViewItem = Form1.不閃的listview1.Items(CInt(row))
             If fn.Text <> keep_str Then m_item.SubItems(1).Text = fn.Text

@@ -57,13 +57,13 @@ Public Class Form8
                 Dim treenodeA As Object = New TreeNode("帳號集合")
                 Me.TreeView1.Nodes.Add(treenodeA)
 
-                Dim index_accout As Integer = 0
+                Dim index_account As Integer = 0
                 Dim index_files As Integer = 0
                 Dim index As Integer = 0
                 For Each account As String In Me.ListBox3.Items
                     ' Block mode: the account at position k gets files k*N .. k*N+N-1, where N is
                     ' NumericUpDown1. With N=4 and 10 files, the accounts get 0-3, 4-7 and 8-9.
-                    If index_accout * NumericUpDown1.Value > Me.ListBox4.Items.Count Then
+                    If index_account * NumericUpDown1.Value > Me.ListBox4.Items.Count Then
                         Me.不閃的listview1.EndUpdate()
                         Call display_StatusBarPanel3()
                         Exit Sub
@@ -71,23 +71,23 @@ Public Class Form8
                     Me.TreeView1.Nodes.Item(0).Nodes.Add(New TreeNode(account))
 
                     For index2 As Integer = 0 To Convert.ToInt32(NumericUpDown1.Value - 1)
-                        index_files = Convert.ToInt32(index_accout * NumericUpDown1.Value + index2)
+                        index_files = Convert.ToInt32(index_account * NumericUpDown1.Value + index2)
                         If index_files > Me.ListBox4.Items.Count - 1 Then
                             Me.不閃的listview1.EndUpdate()
                             Call display_StatusBarPanel3()
                             Exit Sub
                         End If
 
-                        ' index_accout equals this account's node position, because the tree was
+                        ' index_account equals this account's node position, because the tree was
                         ' just cleared and one node is added per account.
-                        Me.TreeView1.Nodes.Item(0).Nodes.Item(index_accout).Nodes.Add(New TreeNode(Me.ListBox4.Items(index_files)))
+                        Me.TreeView1.Nodes.Item(0).Nodes.Item(index_account).Nodes.Add(New TreeNode(Me.ListBox4.Items(index_files)))
 
                         Dim listviewitem_ As ListViewItem = New ListViewItem(My.Computer.FileSystem.GetFileInfo(Me.ListBox4.Items(index_files)).Name)
                         listviewitem_.SubItems.Add(account)
                         listviewitem_.SubItems.Add(Me.ListBox4.Items(index_files))
                         Me.不閃的listview1.Items.Add(listviewitem_)
 
-                        index = Convert.ToInt32(index_accout * NumericUpDown1.Value + index2)
+                        index = Convert.ToInt32(index_account * NumericUpDown1.Value + index2)
                     Next
                     ' Stops when the last file ended a block exactly, so no account node without
                     ' files is added.
@@ -96,7 +96,7 @@ Public Class Form8
                         Call display_StatusBarPanel3()
                         Exit Sub
                     End If
-                    index_accout += 1
+                    index_account += 1
                 Next
                 Me.不閃的listview1.EndUpdate()
                 Call display_StatusBarPanel3()
@@ -116,13 +116,13 @@ Public Class Form8
                 Dim treenodeA As Object = New TreeNode("帳號集合")
                 Me.TreeView1.Nodes.Add(treenodeA)
 
-                Dim index_accout As Integer = 1
+                Dim index_account As Integer = 1
                 Dim index_files As Integer = 0
                 For Each account As String In Me.ListBox3.Items
                     ' Round-robin: index_files here is the account position p, which is also its
-                    ' node index and its first file. index_accout is one more than the entries
+                    ' node index and its first file. index_account is one more than the entries
                     ' added, so this also stops once as many entries as files exist.
-                    If index_files > Me.ListBox4.Items.Count - 1 Or index_accout > Me.ListBox4.Items.Count Then
+                    If index_files > Me.ListBox4.Items.Count - 1 Or index_account > Me.ListBox4.Items.Count Then
                         Me.不閃的listview1.EndUpdate()
                         Call sort_listview()
                         Call display_StatusBarPanel3()
@@ -142,7 +142,7 @@ Public Class Form8
                         listviewitem_.SubItems.Add(Me.ListBox4.Items(index2))
                         Me.不閃的listview1.Items.Add(listviewitem_)
 
-                        index_accout += 1
+                        index_account += 1
                     Next
 
                     index_files += 1

@@ -10,7 +10,7 @@ Module Module1
     Public auto_re_up_time As Integer ' 自動重新上傳的間隔分鐘 (10 to 60)
     Public default_upl As String = "" ' 預設上傳腳本
     Public auto_save_dl As Boolean
-    Public shoutdown As Boolean
+    Public shutdown As Boolean
     Public auto_re_up As Boolean
     Public one_used As Boolean
     Public shareme_used As Boolean

@@ -62,8 +62,8 @@ Partial Public Class up_
     Dim post_data_ As String = "" ' 參數列(monita多載送出用)
     Dim user_header_ As String = "" ' 使用者設定的欄頭
     Dim proc_exit As Boolean = False
-    Dim up_succes As Boolean = False
-    Dim up_succes_wait As Boolean = False
+    Dim up_success As Boolean = False
+    Dim up_success_wait As Boolean = False
     Dim myasy As New AsyncCallback(AddressOf AsyncrReadCallBack)
     Dim myasy2 As New AsyncCallback(AddressOf AsyncrReadCallBack2)
     Dim AsyncrProcess_err As Boolean = False ' 非同步錯誤

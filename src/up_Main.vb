@@ -24,7 +24,7 @@ Partial Public Class up_
             For run As Integer = 1 To m_max_Retry
                 have_MaxRetry = run = m_max_Retry
                 Dim ok As Boolean = Run_Script()
-                If form.canel_thread(use_thread) Then Return
+                If form.cancel_thread(use_thread) Then Return
                 If ok Then
                     Dim last As Integer = 0
                     For i As Integer = 1 To 11
@@ -50,7 +50,7 @@ Partial Public Class up_
                     Report_log("众" & m_retry_time & " 秒後重試")
                     Dim t_wait As DateTime = Now
                     While (Now - t_wait).TotalSeconds < m_retry_time
-                        If form.canel_thread(use_thread) Then Return
+                        If form.cancel_thread(use_thread) Then Return
                         Threading.Thread.Sleep(50)
                     End While
                 End If
@@ -86,7 +86,7 @@ Partial Public Class up_
         err_report = ""
         Procedure_seek = 1
         While Procedure_seek <= Procedure_total_seek And Not proc_exit
-            If form.canel_thread(use_thread) Then Return False
+            If form.cancel_thread(use_thread) Then Return False
             Procedure_seek_Now = Procedure_seek
             Procedure_seek += 1
             Dim line As String = gdl_run(Procedure_seek_Now)
@@ -334,7 +334,7 @@ Partial Public Class up_
         _time_before = Now
         _time_before_2 = Now
         Do
-            If form.canel_thread(use_thread) Then
+            If form.cancel_thread(use_thread) Then
                 m_Request.Abort()
                 Return False
             End If
@@ -365,7 +365,7 @@ Partial Public Class up_
     Private Function Wait_async(ByRef done As Boolean) As Boolean
         _time_before_2 = Now
         While Not done
-            If form.canel_thread(use_thread) Then
+            If form.cancel_thread(use_thread) Then
                 m_Request.Abort()
                 Return False
             End If
