@@ -75,7 +75,7 @@ Public Class Form2
             Dim info As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(file_)
             Dim listviewitem_ As New ListViewItem(Format(index, "0000"))
             listviewitem_.ImageIndex = image_index
-            listviewitem_.SubItems.AddRange(New String() {info.Name, Format(Val(If(info.Exists, info.Length, 0)), "###,###,###,###,###"), "", "", "", "", _
+            listviewitem_.SubItems.AddRange(New String() {info.Name, Format(If(info.Exists, info.Length, 0), "###,###,###,###,###"), "", "", "", "", _
                 account, file_, Scheduling_str, proxy, TextBox2.Text, gdl_path_, "", ""})
             Form1.不閃的listview1.Items.Add(listviewitem_)
         Next

@@ -50,7 +50,6 @@ Public Class Form6
         ' DesktopDirectory special folder.
         If node1.FullPath = "桌面" Then
             Try
-                Dim DESKTOP As String = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
                 For Each o1 As String In Directory.GetDirectories(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
                     With node1.Nodes.Add(Path.GetFileName(o1))
                         .Tag = 1
@@ -67,7 +66,6 @@ Public Class Form6
             Try
                 ' The "桌面\" prefix is swapped for the real desktop directory. For example,
                 ' "桌面\Docs" becomes "<desktop>\Docs".
-                Dim DESKTOP As String = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & node1.FullPath.Replace("桌面\", "")
                 For Each o1 As String In Directory.GetDirectories(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & node1.FullPath.Replace("桌面\", ""))
                     With node1.Nodes.Add(Path.GetFileName(o1))
                         .Tag = 1
@@ -79,7 +77,6 @@ Public Class Form6
             Exit Sub
         End If
         Try
-            Dim FullPath As String = node1.FullPath
             For Each o1 As String In Directory.GetDirectories(node1.FullPath)
                 With node1.Nodes.Add(Path.GetFileName(o1))
                     .Tag = 1

@@ -12,7 +12,7 @@ Public Class Form8
             Me.TreeView1.Nodes.Clear()
             ' Every method below reads Nodes.Item(0) as this root, so each path that clears the
             ' tree adds it back at once.
-            Dim treenodeA As Object = New TreeNode("帳號集合")
+            Dim treenodeA As New TreeNode("帳號集合")
             Me.TreeView1.Nodes.Add(treenodeA)
             display_StatusBarPanel3()
 
@@ -54,7 +54,7 @@ Public Class Form8
                 Me.不閃的listview1.ListViewItemSorter = Nothing
                 Me.不閃的listview1.BeginUpdate()
 
-                Dim treenodeA As Object = New TreeNode("帳號集合")
+                Dim treenodeA As New TreeNode("帳號集合")
                 Me.TreeView1.Nodes.Add(treenodeA)
 
                 Dim index_account As Integer = 0
@@ -113,7 +113,7 @@ Public Class Form8
                 Me.不閃的listview1.Items.Clear()
                 Me.不閃的listview1.BeginUpdate()
 
-                Dim treenodeA As Object = New TreeNode("帳號集合")
+                Dim treenodeA As New TreeNode("帳號集合")
                 Me.TreeView1.Nodes.Add(treenodeA)
 
                 Dim index_account As Integer = 1
@@ -297,7 +297,7 @@ Public Class Form8
                 ' The size is read from disk now. The "#" format prints nothing for a zero-length
                 ' file, or for one that is no longer there (its upload then fails on its own row).
                 Dim info As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(preview_item.SubItems.Item(2).Text)
-                listviewitem_.SubItems.Add(Format(Val(If(info.Exists, info.Length, 0)), "###,###,###,###,###"))
+                listviewitem_.SubItems.Add(Format(If(info.Exists, info.Length, 0), "###,###,###,###,###"))
                 ' The positions are 0 number, 1 name, 2 size, 7 account, 8 path, 9-10 scheduling,
                 ' 11 remark and 12 Form2.gdl_path_, 15 columns in all. Keep the blank columns in
                 ' place.
@@ -343,7 +343,7 @@ Public Class Form8
         Try
             Me.不閃的listview1.Items.Clear()
             Me.TreeView1.Nodes.Clear()
-            Dim treenodeA As Object = New TreeNode("帳號集合")
+            Dim treenodeA As New TreeNode("帳號集合")
             Me.TreeView1.Nodes.Add(treenodeA)
             Call display_StatusBarPanel3()
         Catch ex As Exception
