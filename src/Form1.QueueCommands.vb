@@ -252,21 +252,21 @@ Partial Public Class Form1
 
     Private Sub 不含檔名ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 不含檔名ToolStripMenuItem.Click
         Try
-            Dim xx As String = ""
+            Dim copy_text As String = ""
 
             For Each m_item As ListViewItem In Me.不閃的listview1.SelectedItems
 
                 ' Only the text before the first "^" in column 6 is copied. For example, "a^b"
                 ' copies "a".
-                Dim ss() As String = m_item.SubItems(6).Text.Split(New [Char]() {"^"c})
-                xx = xx & ss(0) & vbCrLf
+                Dim links() As String = m_item.SubItems(6).Text.Split(New [Char]() {"^"c})
+                copy_text = copy_text & links(0) & vbCrLf
                 Application.DoEvents()
 
             Next m_item
 
             ' Clipboard.SetText throws on an empty string. With nothing selected, nothing is
             ' copied and the empty Catch absorbs the exception.
-            My.Computer.Clipboard.SetText(xx)
+            My.Computer.Clipboard.SetText(copy_text)
 
 
         Catch ex As Exception
@@ -276,18 +276,18 @@ Partial Public Class Form1
 
     Private Sub 包括檔名ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 包括檔名ToolStripMenuItem.Click
         Try
-            Dim xx As String = ""
+            Dim copy_text As String = ""
 
             For Each m_item As ListViewItem In Me.不閃的listview1.SelectedItems
 
-                Dim ss() As String = m_item.SubItems(6).Text.Split(New [Char]() {"^"c})
+                Dim links() As String = m_item.SubItems(6).Text.Split(New [Char]() {"^"c})
                 ' Each line has the form column6-part|file name.
-                xx = xx & ss(0) & "|" & m_item.SubItems(1).Text & vbCrLf
+                copy_text = copy_text & links(0) & "|" & m_item.SubItems(1).Text & vbCrLf
                 Application.DoEvents()
 
             Next m_item
 
-            My.Computer.Clipboard.SetText(xx)
+            My.Computer.Clipboard.SetText(copy_text)
 
 
         Catch ex As Exception
@@ -297,20 +297,20 @@ Partial Public Class Form1
 
     Private Sub ProxyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProxyToolStripMenuItem.Click
         Try
-            Dim xx As String = ""
+            Dim copy_text As String = ""
             Dim m_proxy As String = ""
             For ii As Integer = 0 To Me.不閃的listview1.SelectedItems.Count - 1
 
                 m_proxy = 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(ii).Index).SubItems(10).Text
                 ' Duplicates are found by comparing whole lines of the text built so far. An empty
                 ' proxy matches the empty last part and is never added.
-                If Array.IndexOf(Split(xx, vbCrLf), m_proxy) = -1 Then
-                    xx = xx & m_proxy & vbCrLf
+                If Array.IndexOf(Split(copy_text, vbCrLf), m_proxy) = -1 Then
+                    copy_text = copy_text & m_proxy & vbCrLf
                     Application.DoEvents()
                 End If
             Next
 
-            My.Computer.Clipboard.SetText(xx)
+            My.Computer.Clipboard.SetText(copy_text)
 
 
         Catch ex As Exception
@@ -320,15 +320,15 @@ Partial Public Class Form1
 
     Private Sub 描述ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 描述ToolStripMenuItem.Click
         Try
-            Dim xx As String = ""
+            Dim copy_text As String = ""
 
             For ii As Integer = 0 To Me.不閃的listview1.SelectedItems.Count - 1
 
-                xx = xx & 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(ii).Index).SubItems(11).Text & vbCrLf
+                copy_text = copy_text & 不閃的listview1.Items.Item(不閃的listview1.SelectedItems.Item(ii).Index).SubItems(11).Text & vbCrLf
                 Application.DoEvents()
             Next
 
-            My.Computer.Clipboard.SetText(xx)
+            My.Computer.Clipboard.SetText(copy_text)
 
 
         Catch ex As Exception
