@@ -109,31 +109,31 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                 ' slot or changes a row's state.
                 If thread(i).IsAlive = False Then
                     queue_up = 0
-                    For Each byName As ListViewItem In 不閃的listview1.Items
+                    For Each row As ListViewItem In 不閃的listview1.Items
 
                         Application.DoEvents()
                         System.Threading.Thread.Sleep(1)
                         If BackgroundWorker3.CancellationPending = True Then Return
                         ' Image 1 rows are moved to the completed list. Image 4 rows are started,
                         ' and image 5 rows wait for their time window.
-                        If byName.ImageIndex = 1 Then
+                        If row.ImageIndex = 1 Then
                             itemMoved = Nothing
                             不閃的listview1.ListViewItemSorter = Nothing
-                            itemMoved = byName
-                            不閃的listview1.Items.RemoveAt(byName.Index)
+                            itemMoved = row
+                            不閃的listview1.Items.RemoveAt(row.Index)
                             不閃的listview3.Items.Add(itemMoved)
 
                             StatusBarPanel1.Text = " 佇列：" & 不閃的listview1.Items.Count
                             StatusBarPanel4.Text = " 完成：" & 不閃的listview3.Items.Count
 
-                        ElseIf byName.ImageIndex = 4 Then
+                        ElseIf row.ImageIndex = 4 Then
                             ' When one_used is set, a row is skipped if its path-and-account key
                             ' is already held by a slot. Only slots 1 to 5 are checked.
-                            If one_used And byName.SubItems(7).Text <> "" Then
+                            If one_used And row.SubItems(7).Text <> "" Then
                                 Dim slot_busy As Boolean = False
                                 For ii As Integer = 1 To 5
 
-                                    If upl_idpw(ii) = byName.SubItems(12).Text & byName.SubItems(7).Text Then
+                                    If upl_idpw(ii) = row.SubItems(12).Text & row.SubItems(7).Text Then
                                         slot_busy = True
                                         Exit For
                                     End If
@@ -146,48 +146,48 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
 
                             Dim up_a As New up_(Me)
                             thread(i) = New System.Threading.Thread(AddressOf up_a.Up_Main)
-                            up_a.only_value = byName.SubItems(0).Text
+                            up_a.only_value = row.SubItems(0).Text
                             ' This index is cached so ChangeTextBoxText can find the row without a
                             ' search.
-                            row_thread(i) = byName.Index
-                            up_a.filename_ = byName.SubItems(1).Text
+                            row_thread(i) = row.Index
+                            up_a.filename_ = row.SubItems(1).Text
                             ' A missing local file gives a size of 0, and the upload is still
                             ' started.
-                            If My.Computer.FileSystem.FileExists(byName.SubItems(8).Text) Then
-                                up_a.filesize = My.Computer.FileSystem.GetFileInfo(byName.SubItems(8).Text).Length
+                            If My.Computer.FileSystem.FileExists(row.SubItems(8).Text) Then
+                                up_a.filesize = My.Computer.FileSystem.GetFileInfo(row.SubItems(8).Text).Length
                             Else
                                 up_a.filesize = 0
                             End If
                             Try
-                                If byName.SubItems(7).Text <> "" Then
+                                If row.SubItems(7).Text <> "" Then
                                     ' The account is "id:pw". Only the first two fields are kept, so
                                     ' text after a second colon is dropped.
-                                    Dim id_pw() As String = byName.SubItems(7).Text.Split(":"c)
+                                    Dim id_pw() As String = row.SubItems(7).Text.Split(":"c)
                                     up_a.id = id_pw(0)
                                     up_a.pw = id_pw(1)
                                 End If
-                                up_a.file1 = byName.SubItems(8).Text
+                                up_a.file1 = row.SubItems(8).Text
                                 ' Marking the row as image 0 keeps later passes from starting it
                                 ' again.
-                                byName.ImageIndex = 0 '改變listview
+                                row.ImageIndex = 0 '改變listview
                                 cancel_thread(i) = False
 
                                 ' The row records which slot is uploading it.
-                                byName.Tag = i
+                                row.Tag = i
 
                                 up_a.use_thread = i
                                 ' Clears the result columns left over from an earlier run of this row.
-                                byName.SubItems(3).Text = ""
-                                byName.SubItems(4).Text = ""
-                                byName.SubItems(5).Text = ""
-                                byName.SubItems(6).Text = ""
-                                If Regex.IsMatch(byName.SubItems(10).Text, "[:]{1}") And Not Regex.IsMatch(byName.SubItems(10).Text, "@") Then ' 判斷有沒有加入proxy動動
-                                    collection = Regex.Matches(byName.SubItems(10).Text, "([^:]+):([^\s]+)")
+                                row.SubItems(3).Text = ""
+                                row.SubItems(4).Text = ""
+                                row.SubItems(5).Text = ""
+                                row.SubItems(6).Text = ""
+                                If Regex.IsMatch(row.SubItems(10).Text, "[:]{1}") And Not Regex.IsMatch(row.SubItems(10).Text, "@") Then ' 判斷有沒有加入proxy動動
+                                    collection = Regex.Matches(row.SubItems(10).Text, "([^:]+):([^\s]+)")
                                     up_a._ProxyUrl = collection(0).Groups(1).ToString
                                     up_a._Port = CInt(collection(0).Groups(2).ToString)
 
-                                ElseIf Regex.IsMatch(byName.SubItems(10).Text, "[:]{1,}") Then
-                                    collection = Regex.Matches(byName.SubItems(10).Text, "([^:]+):([^@]+)@([^:]+):([^\s]+)")
+                                ElseIf Regex.IsMatch(row.SubItems(10).Text, "[:]{1,}") Then
+                                    collection = Regex.Matches(row.SubItems(10).Text, "([^:]+):([^@]+)@([^:]+):([^\s]+)")
                                     up_a._ProxyUrl = collection(0).Groups(1).ToString
                                     up_a._Port = CInt(collection(0).Groups(2).ToString)
                                     up_a._Proxy_id = collection(0).Groups(3).ToString
@@ -196,20 +196,20 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                             Catch ex As Exception
                                 ' A malformed account or proxy fails this row alone, with the reason in
                                 ' its log, and the pass goes on to the next row.
-                                byName.ImageIndex = 11
-                                byName.Tag = "98754"
-                                byName.Name += Now & "^無法開始上傳: " & ex.Message & "刕虼"
+                                row.ImageIndex = 11
+                                row.Tag = "98754"
+                                row.Name += Now & "^無法開始上傳: " & ex.Message & "刕虼"
                                 GoTo next_row
                             End Try
-                            up_a.desc = byName.SubItems(11).Text
-                            up_a._gdl_path = byName.SubItems(12).Text
+                            up_a.desc = row.SubItems(11).Text
+                            up_a._gdl_path = row.SubItems(12).Text
                             Dim time_h As Date = Date.Now
                             ' Column 13 only exists on rows with exactly 15 sub-items. Shorter
                             ' rows get no start time.
-                            If byName.SubItems.Count = 15 Then
-                                byName.SubItems(13).Text = time_h.ToString
+                            If row.SubItems.Count = 15 Then
+                                row.SubItems(13).Text = time_h.ToString
                             End If
-                            upl_idpw(i) = byName.SubItems(12).Text & byName.SubItems(7).Text
+                            upl_idpw(i) = row.SubItems(12).Text & row.SubItems(7).Text
 
                             ' This is the last cancellation check before the thread starts. The
                             ' row has already been set to image 0 by this point.
@@ -220,24 +220,24 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                             queue_up = queue_up + 1
                             ' Only one upload is started per slot per pass.
                             Exit For
-                        ElseIf byName.ImageIndex = 5 Then
+                        ElseIf row.ImageIndex = 5 Then
                             ' The schedule column is "x@start@end", and fields 1 and 2 are
                             ' compared as numbers with getTime2(Now). Both ends of the window are
                             ' included.
-                            Dim date_array() As String = byName.SubItems(9).Text.Split("@"c)
+                            Dim date_array() As String = row.SubItems(9).Text.Split("@"c)
                             If Val(getTime2(Now)) >= Val(date_array(1)) And Val(getTime2(Now)) <= Val(date_array(2)) Then
                                 ' Inside the window, the row becomes ready (image 4) and is
                                 ' started on a later pass.
-                                byName.ImageIndex = 4
+                                row.ImageIndex = 4
                                 queue_up = queue_up + 1
                                 Exit For
                             ElseIf Val(getTime2(Now)) > Val(date_array(2)) Then
                                 ' Once the window has passed, the row is ended as image 3. A
                                 ' red-marked ("刕") log entry is added, and the schedule is cleared
                                 ' so it is not checked again.
-                                byName.ImageIndex = 3
-                                byName.Name += Now & "^排程時間已超過!!終止任務!!刕虼"
-                                byName.SubItems(9).Text = ""
+                                row.ImageIndex = 3
+                                row.Name += Now & "^排程時間已超過!!終止任務!!刕虼"
+                                row.SubItems(9).Text = ""
                             End If
 
                         End If
