@@ -43,11 +43,11 @@ Partial Public Class up_
     ''' <summary>
     ''' This is 11 by 11, with indexes 0 to 10 in each dimension.
     ''' </summary>
-    Dim MatchCollection(10, 10) As Object
+    Dim match_groups(10, 10) As Object
 
     Dim Matches_Boolean As String = ""
 
-    Dim MatchCollection2(10, 10) As Object
+    Dim match_groups2(10, 10) As Object
 
     Dim Matches_Boolean2 As String = ""
     Dim user_var As New Dictionary(Of String, String) ' 使用者變數

@@ -113,7 +113,7 @@ Partial Public Class up_
         Dim name As String = m.Groups(1).Value
         Dim mm As Match = Regex.Match(name, "^M\((\d+),(\d+)\)$", RegexOptions.IgnoreCase)
         If mm.Success AndAlso Val(mm.Groups(1).Value) <= 10 AndAlso Val(mm.Groups(2).Value) <= 10 Then
-            Return MatchCollection(CInt(mm.Groups(1).Value), CInt(mm.Groups(2).Value)) & ""
+            Return match_groups(CInt(mm.Groups(1).Value), CInt(mm.Groups(2).Value)) & ""
         End If
         ' 變數名稱都以小寫存放 (Set_var)
         Dim value As String = Nothing
@@ -146,12 +146,12 @@ Partial Public Class up_
                 Set_var(a(0), GetstrToVariable(page_, a(2), a(3), Val(a(1))))
             Case "MATCH"
                 a = Args(rest, 1)
-                Array.Clear(MatchCollection, 0, MatchCollection.Length)
+                Array.Clear(match_groups, 0, match_groups.Length)
                 match_col = Regex.Matches(page_, a(0))
                 Matches_Boolean = (match_col.Count > 0).ToString
                 For i As Integer = 0 To Math.Min(match_col.Count, 11) - 1
                     For j As Integer = 0 To Math.Min(match_col(i).Groups.Count, 11) - 1
-                        MatchCollection(i, j) = match_col(i).Groups(j).Value
+                        match_groups(i, j) = match_col(i).Groups(j).Value
                     Next
                 Next
             Case "IFFIND"
