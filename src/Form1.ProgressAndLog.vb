@@ -144,29 +144,29 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
 
                             End If
 
-                            Dim up_a As New up_(Me)
-                            thread(i) = New System.Threading.Thread(AddressOf up_a.Up_Main)
-                            up_a.only_value = row.SubItems(0).Text
+                            Dim uploader As New up_(Me)
+                            thread(i) = New System.Threading.Thread(AddressOf uploader.Up_Main)
+                            uploader.only_value = row.SubItems(0).Text
                             ' This index is cached so ChangeTextBoxText can find the row without a
                             ' search.
                             row_thread(i) = row.Index
-                            up_a.filename_ = row.SubItems(1).Text
+                            uploader.filename_ = row.SubItems(1).Text
                             ' A missing local file gives a size of 0, and the upload is still
                             ' started.
                             If My.Computer.FileSystem.FileExists(row.SubItems(8).Text) Then
-                                up_a.filesize = My.Computer.FileSystem.GetFileInfo(row.SubItems(8).Text).Length
+                                uploader.filesize = My.Computer.FileSystem.GetFileInfo(row.SubItems(8).Text).Length
                             Else
-                                up_a.filesize = 0
+                                uploader.filesize = 0
                             End If
                             Try
                                 If row.SubItems(7).Text <> "" Then
                                     ' The account is "id:pw". Only the first two fields are kept, so
                                     ' text after a second colon is dropped.
                                     Dim id_pw() As String = row.SubItems(7).Text.Split(":"c)
-                                    up_a.id = id_pw(0)
-                                    up_a.pw = id_pw(1)
+                                    uploader.id = id_pw(0)
+                                    uploader.pw = id_pw(1)
                                 End If
-                                up_a.file1 = row.SubItems(8).Text
+                                uploader.file1 = row.SubItems(8).Text
                                 ' Marking the row as image 0 keeps later passes from starting it
                                 ' again.
                                 row.ImageIndex = 0 '改變listview
@@ -175,7 +175,7 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                                 ' The row records which slot is uploading it.
                                 row.Tag = i
 
-                                up_a.use_thread = i
+                                uploader.use_thread = i
                                 ' Clears the result columns left over from an earlier run of this row.
                                 row.SubItems(3).Text = ""
                                 row.SubItems(4).Text = ""
@@ -183,15 +183,15 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                                 row.SubItems(6).Text = ""
                                 If Regex.IsMatch(row.SubItems(10).Text, "[:]{1}") And Not Regex.IsMatch(row.SubItems(10).Text, "@") Then ' 判斷有沒有加入proxy動動
                                     collection = Regex.Matches(row.SubItems(10).Text, "([^:]+):([^\s]+)")
-                                    up_a._ProxyUrl = collection(0).Groups(1).ToString
-                                    up_a._Port = CInt(collection(0).Groups(2).ToString)
+                                    uploader._ProxyUrl = collection(0).Groups(1).ToString
+                                    uploader._Port = CInt(collection(0).Groups(2).ToString)
 
                                 ElseIf Regex.IsMatch(row.SubItems(10).Text, "[:]{1,}") Then
                                     collection = Regex.Matches(row.SubItems(10).Text, "([^:]+):([^@]+)@([^:]+):([^\s]+)")
-                                    up_a._ProxyUrl = collection(0).Groups(1).ToString
-                                    up_a._Port = CInt(collection(0).Groups(2).ToString)
-                                    up_a._Proxy_id = collection(0).Groups(3).ToString
-                                    up_a._Proxy_pw = collection(0).Groups(4).ToString
+                                    uploader._ProxyUrl = collection(0).Groups(1).ToString
+                                    uploader._Port = CInt(collection(0).Groups(2).ToString)
+                                    uploader._Proxy_id = collection(0).Groups(3).ToString
+                                    uploader._Proxy_pw = collection(0).Groups(4).ToString
                                 End If
                             Catch ex As Exception
                                 ' A malformed account or proxy fails this row alone, with the reason in
@@ -201,8 +201,8 @@ Partial Public Class Form1 : Inherits System.Windows.Forms.Form
                                 row.Name += Now & "^無法開始上傳: " & ex.Message & "刕虼"
                                 GoTo next_row
                             End Try
-                            up_a.desc = row.SubItems(11).Text
-                            up_a._gdl_path = row.SubItems(12).Text
+                            uploader.desc = row.SubItems(11).Text
+                            uploader._gdl_path = row.SubItems(12).Text
                             Dim time_h As Date = Date.Now
                             ' Column 13 only exists on rows with exactly 15 sub-items. Shorter
                             ' rows get no start time.

@@ -100,13 +100,13 @@ Public Class Form6
                 Dim FullPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
                 不閃的listview1.ListViewItemSorter = Nothing
                 不閃的listview1.BeginUpdate()
-                Dim dirr() As String = Nothing
+                Dim dirs() As String = Nothing
                 Try
-                    dirr = Directory.GetDirectories(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+                    dirs = Directory.GetDirectories(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
                 Catch ex As Exception
                 End Try
-                If Not IsNothing(dirr) Then
-                    For Each dir As String In dirr
+                If Not IsNothing(dirs) Then
+                    For Each dir As String In dirs
                         Try
                             Dim item As New ListViewItem(Path.GetFileName(dir))
                             item.ImageIndex = 0 : item.BackColor = System.Drawing.Color.FromArgb(253, 245, 230)
@@ -117,13 +117,13 @@ Public Class Form6
                         End Try
                     Next
                 End If
-                Dim fill() As String = Nothing
+                Dim files() As String = Nothing
                 Try
-                    fill = Directory.GetFiles(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+                    files = Directory.GetFiles(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
                 Catch ex As Exception
                 End Try
-                If Not IsNothing(fill) Then
-                    For Each fi As String In fill
+                If Not IsNothing(files) Then
+                    For Each fi As String In files
                         Try
                             Dim items As New ListViewItem(Path.GetFileName(fi))
                             ' Ceiling division to whole KB: 1500 bytes gives -Int(-1.46), which is
@@ -147,13 +147,13 @@ Public Class Form6
                 Dim FullPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & TreeView1.SelectedNode.FullPath.Replace("桌面\", "")
                 不閃的listview1.ListViewItemSorter = Nothing
                 不閃的listview1.BeginUpdate()
-                Dim dirr() As String = Nothing
+                Dim dirs() As String = Nothing
                 Try
-                    dirr = Directory.GetDirectories(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & TreeView1.SelectedNode.FullPath.Replace("桌面\", ""))
+                    dirs = Directory.GetDirectories(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & TreeView1.SelectedNode.FullPath.Replace("桌面\", ""))
                 Catch ex As Exception
                 End Try
-                If Not IsNothing(dirr) Then
-                    For Each dir As String In dirr
+                If Not IsNothing(dirs) Then
+                    For Each dir As String In dirs
                         Try
                             Dim item As New ListViewItem(Path.GetFileName(dir))
                             item.ImageIndex = 0 : item.BackColor = System.Drawing.Color.FromArgb(253, 245, 230)
@@ -164,13 +164,13 @@ Public Class Form6
                         End Try
                     Next
                 End If
-                Dim fill() As String = Nothing
+                Dim files() As String = Nothing
                 Try
-                    fill = Directory.GetFiles(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & TreeView1.SelectedNode.FullPath.Replace("桌面\", ""))
+                    files = Directory.GetFiles(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & TreeView1.SelectedNode.FullPath.Replace("桌面\", ""))
                 Catch ex As Exception
                 End Try
-                If Not IsNothing(fill) Then
-                    For Each fi As String In fill
+                If Not IsNothing(files) Then
+                    For Each fi As String In files
                         Try
                             Dim items As New ListViewItem(Path.GetFileName(fi))
                             items.SubItems.Add(Format(-Int(-My.Computer.FileSystem.GetFileInfo(fi).Length / 1024), "#,###,###,###0") & " KB")
@@ -191,13 +191,13 @@ Public Class Form6
             Dim FullPath As String = e.Node.FullPath
             不閃的listview1.ListViewItemSorter = Nothing
             不閃的listview1.BeginUpdate()
-            Dim dirr() As String = Nothing
+            Dim dirs() As String = Nothing
             Try
-                dirr = Directory.GetDirectories(TreeView1.SelectedNode.FullPath)
+                dirs = Directory.GetDirectories(TreeView1.SelectedNode.FullPath)
             Catch ex As Exception
             End Try
-            If Not IsNothing(dirr) Then
-                For Each dir As String In dirr
+            If Not IsNothing(dirs) Then
+                For Each dir As String In dirs
                     Try
                         Dim item As New ListViewItem(Path.GetFileName(dir))
                         item.ImageIndex = 0 : item.BackColor = System.Drawing.Color.FromArgb(253, 245, 230)
@@ -212,13 +212,13 @@ Public Class Form6
                     End Try
                 Next
             End If
-            Dim fill() As String = Nothing
+            Dim files() As String = Nothing
             Try
-                fill = Directory.GetFiles(TreeView1.SelectedNode.FullPath)
+                files = Directory.GetFiles(TreeView1.SelectedNode.FullPath)
             Catch ex As Exception
             End Try
-            If Not IsNothing(fill) Then
-                For Each fi As String In fill
+            If Not IsNothing(files) Then
+                For Each fi As String In files
                     Try
                         Dim items As New ListViewItem(Path.GetFileName(fi))
                         items.SubItems.Add(Format(-Int(-My.Computer.FileSystem.GetFileInfo(fi).Length / 1024), "#,###,###,###0") & " KB")
